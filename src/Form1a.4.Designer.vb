@@ -1,0 +1,59 @@
+Partial Class Form1a
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
+    Friend WithEvents btn As System.Windows.Forms.Button
+    Friend WithEvents MenuItem19 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem20 As System.Windows.Forms.MenuItem
+    Friend WithEvents PictureBoxAddCompLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents browseDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents MenuItem21 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem22 As System.Windows.Forms.MenuItem
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents MenuItem23 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem24 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem25 As System.Windows.Forms.MenuItem
+    Friend WithEvents lblBind As System.Windows.Forms.Label
+    Friend WithEvents MenuItem26 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem27 As System.Windows.Forms.MenuItem
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents lblRecCountBack As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents MainMenu As System.Windows.Forms.MainMenu
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents txtAddCompPOBox As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompZip As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents txtAddCompState As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompCity As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompName As System.Windows.Forms.TextBox
+    Friend WithEvents PrintDoc As System.Drawing.Printing.PrintDocument
+    Friend WithEvents txtAddCompStreet As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompDivision As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompEMail As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompFloor As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompWebSite As System.Windows.Forms.TextBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents btnAddCompAbort As System.Windows.Forms.Button
+    Friend WithEvents btnAddCompDone As System.Windows.Forms.Button
+    Friend WithEvents txtAddCompImage As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddCompImageHeight As System.Windows.Forms.TextBox
+    Friend WithEvents lblAddEmpRtClick As System.Windows.Forms.Label
+    Friend WithEvents lbliComp As System.Windows.Forms.Label
+    Friend WithEvents myGrid As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGridTableStyle1 As System.Windows.Forms.DataGridTableStyle
+    Friend WithEvents txtFind As System.Windows.Forms.TextBox
+    Friend WithEvents lblfind As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents MIMainHelp As System.Windows.Forms.MenuItem
+
+End Class

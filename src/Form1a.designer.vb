@@ -1,0 +1,55 @@
+Partial Class Form1a
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MICompany0 As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpEMail As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpTitle As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpLast As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpFirstLast As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpFirstMiLast As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpExpDate As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpLastFirst As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpLastFirstMiddle As System.Windows.Forms.MenuItem
+    Friend WithEvents TabPageCompany As System.Windows.Forms.TabPage
+    Friend WithEvents MIEmpPosition As System.Windows.Forms.MenuItem
+    Friend WithEvents TabPageFront As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageBack As System.Windows.Forms.TabPage
+    Friend WithEvents PanelBadgeFrontTabBG As System.Windows.Forms.Panel
+    Friend WithEvents MIEmpDivision As System.Windows.Forms.MenuItem
+    Friend WithEvents btnFrontPrev As System.Windows.Forms.Button
+    Friend WithEvents btnFrontNext As System.Windows.Forms.Button
+    Friend WithEvents MIFrontBGColor As System.Windows.Forms.MenuItem
+    Friend WithEvents MIEmpCoID As System.Windows.Forms.MenuItem
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblBack6 As System.Windows.Forms.Label
+    Friend WithEvents MIEmpDL As System.Windows.Forms.MenuItem
+    Friend WithEvents lblBack7 As System.Windows.Forms.Label
+    Friend WithEvents lblBack4 As System.Windows.Forms.Label
+    Friend WithEvents lblBack3 As System.Windows.Forms.Label
+    Friend WithEvents MIEmpExt As System.Windows.Forms.MenuItem
+    Friend WithEvents lblBack2 As System.Windows.Forms.Label
+    Friend WithEvents lblBack1 As System.Windows.Forms.Label
+    Friend WithEvents lblBack8 As System.Windows.Forms.Label
+    Friend WithEvents MIEmpName As System.Windows.Forms.MenuItem
+    Friend WithEvents lblBack5 As System.Windows.Forms.Label
+    Friend WithEvents lblFront6 As System.Windows.Forms.Label
+    Friend WithEvents lblFront7 As System.Windows.Forms.Label
+    Friend WithEvents MIEmpData As System.Windows.Forms.MenuItem
+    Friend WithEvents FrontEmpPicBox As System.Windows.Forms.PictureBox
+    Friend WithEvents lblFront5 As System.Windows.Forms.Label
+    Friend WithEvents lblFront4 As System.Windows.Forms.Label
+    Friend WithEvents MICompDivision As System.Windows.Forms.MenuItem
+    Friend WithEvents lblFront3 As System.Windows.Forms.Label
+    Friend WithEvents lblFront2 As System.Windows.Forms.Label
+    Friend WithEvents lblFront1 As System.Windows.Forms.Label
+    Friend WithEvents MICompEMail As System.Windows.Forms.MenuItem
+    Friend WithEvents FrontCompPicBox As System.Windows.Forms.PictureBox
+    Friend WithEvents lblWebsite As System.Windows.Forms.Label
+    Friend WithEvents TabPageAddEmployee As System.Windows.Forms.TabPage
+    Friend WithEvents MICompPhone As System.Windows.Forms.MenuItem
+    Friend WithEvents TabPageAddCompany As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageReview As System.Windows.Forms.TabPage
+    Friend WithEvents BackCompPicBox As System.Windows.Forms.PictureBox
+    Friend WithEvents MICompWebsite As System.Windows.Forms.MenuItem
+End Class

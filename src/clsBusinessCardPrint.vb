@@ -1,0 +1,115 @@
+Imports System.Drawing.Printing.PrintDocument
+Imports System.Drawing.Bitmap
+Imports System.Drawing.Graphics
+Imports System.Drawing.Image
+
+''' <summary>
+''' Captures a panel as it appears on screen and prints it ten times in a two-column grid.
+''' </summary>
+Public Class clsBusinessCardPrint
+
+        Private Declare Auto Function BitBlt Lib "GDI32.DLL" Alias _
+           "BitBlt"  ( _
+              ByVal hdcDest As IntPtr, _
+              ByVal nXDest As Integer, _
+              ByVal nYDest As Integer, _
+              ByVal nWidth As Integer, _
+              ByVal nHeight As Integer, _
+              ByVal hdcSrc As IntPtr, _
+              ByVal nXSrc As Integer, _
+              ByVal nYSrc As Integer, _
+              ByVal dwRop As Integer _
+           ) As Boolean
+
+    Private PanelToPrint As New Panel()
+    Private Print_Image As Image
+    Private ImageFitToPage As Boolean
+    Private PageSetLandscape As Boolean
+    Private PrintDlg As New PrintDialog
+    Private PrintDoc As New Drawing.Printing.PrintDocument
+
+    Public WriteOnly Property Panel() As Panel
+        Set(ByVal Value As Panel)
+            PanelToPrint = Value
+        End Set
+    End Property
+
+    Public WriteOnly Property Landscape() As Boolean
+
+        Set(ByVal Value As Boolean)
+            PageSetLandscape = Value
+        End Set
+    End Property
+
+    Private Sub PrintDoc_PrintPage(ByVal sender As Object, _
+    ByVal e As Drawing.Printing.PrintPageEventArgs)
+
+        Dim LeftMarg As Integer = 50
+        Dim lNIAgentX As Integer
+        Dim NWidth As Integer
+        Dim NGap As Integer = 4 'gap horizontal btw Image
+        Dim NVertGap As Integer = 4
+        Dim labelcount As Integer
+        Dim NIAgentY As Integer = 52
+
+        lNIAgentX = LeftMarg 'left margin.
+        NWidth = Print_Image.Width
+        For labelcount = 0 To 9
+            ' Cards are drawn 4 units larger than the image, and the step is the width plus a gap
+            ' of 4, so neighbouring cards meet edge to edge.
+            e.Graphics.DrawImage(Print_Image, lNIAgentX, NIAgentY, Print_Image.Width + 4, Print_Image.Height + 4)
+            lNIAgentX = lNIAgentX + NWidth + NGap
+            'Check for page width 
+            If lNIAgentX > (LeftMarg + 2 * NWidth) Then
+                lNIAgentX = LeftMarg
+                NIAgentY = NIAgentY + Print_Image.Height + NVertGap
+            End If
+        Next
+    End Sub
+
+    Sub New()
+
+        AddHandler PrintDoc.PrintPage, AddressOf Me.PrintDoc_PrintPage
+
+    End Sub
+
+    Sub Print()
+
+        ' The panel is repainted and pending messages are processed first, because BitBlt copies
+        ' the pixels currently on screen.
+        Application.DoEvents()
+        PanelToPrint.Refresh()
+        Application.DoEvents()
+
+        Dim _Graphic As Graphics = PanelToPrint.CreateGraphics
+        'Draw a panel image on your form's graphics
+        Dim PanelImage As New Bitmap(PanelToPrint.Width, PanelToPrint.Height, _Graphic)
+        Dim gr1 As Graphics = Graphics.FromImage(PanelImage)
+        Dim DestHandle As IntPtr
+        Dim SrcHandle As IntPtr
+        SrcHandle = _Graphic.GetHdc
+        DestHandle = gr1.GetHdc
+        Dim Width As Integer = PanelToPrint.ClientRectangle.Width
+        Dim Height As Integer = PanelToPrint.ClientRectangle.Height
+
+        BitBlt(DestHandle, 0, 0, Width + 8, Height + 8, SrcHandle, _
+               -2, -2, CInt(&HCC0020))
+
+        ' The clone outlives PanelImage and is disposed only after PrintDoc.Print returns, so
+        ' PrintPage has to run within this call.
+        Print_Image = PanelImage.Clone
+        ' Device contexts are released before their Graphics objects are disposed.
+        _Graphic.ReleaseHdc(SrcHandle)
+        gr1.ReleaseHdc(DestHandle)
+        _Graphic.Dispose()
+        gr1.Dispose()
+        PanelImage.Dispose()
+
+        PrintDlg.Document = PrintDoc
+        PrintDoc.DefaultPageSettings.Landscape = PageSetLandscape
+        Dim result As DialogResult = PrintDlg.ShowDialog
+        If result = Windows.Forms.DialogResult.OK Then PrintDoc.Print()
+        Print_Image.Dispose()
+
+    End Sub
+End Class

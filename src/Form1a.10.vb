@@ -190,7 +190,7 @@ Partial Public Class Form1a
 
 
         Catch
-            stLogo = System.Windows.Forms.Application.StartupPath & "\Images\BadgerSystemFrontCompPic.jpg"
+            stLogo = System.Windows.Forms.Application.StartupPath & "/Images/BadgerSystemFrontCompPic.jpg"
 
             bigImage = Image.FromFile(stLogo)
         End Try
@@ -242,7 +242,7 @@ Partial Public Class Form1a
         Dim k As Integer
         Dim Position1 As String
         Dim Title1 As String
-        Dim stLables As String = System.Windows.Forms.Application.StartupPath & "\Images\"
+        Dim stLables As String = System.Windows.Forms.Application.StartupPath & "/Images/"
 
         Me.lblBind.Text = "Profile # " & Me.iGlobPos & " of " & numberofprofiles & " Profiles"
         Me.lblRecCountBack.Text = Me.lblBind.Text

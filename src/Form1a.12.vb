@@ -133,15 +133,6 @@ Partial Public Class Form1a
         End Try
 
     End Sub
-    ' The BitBlt function performs a bit-block transfer of the color data corresponding to a rectangle of pixels 
-    ' from the specified source device context into a destination device context.
-    ' in gdi32.dll, so the entry point is BitBlt, using the standard string marshalling (ANSI:OS decides)
-    <DllImport("GDI32.DLL", EntryPoint:="BitBlt", CharSet:=CharSet.Auto, SetLastError:=True)> _
-    Public Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, _
-    ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, _
-    ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, _
-    ByVal dwRop As Integer) As Boolean
-    End Function
 
     ''' <summary>
     ''' This captures the form's screen pixels and prints that bitmap. Every control that must not
@@ -356,7 +347,7 @@ Partial Public Class Form1a
         Try
             ImageEmp = System.Drawing.Image.FromFile(sTemp)
         Catch
-            ImageEmp = System.Drawing.Image.FromFile(Application.StartupPath & "\Images\BadgerSystemclick.jpg")
+            ImageEmp = System.Drawing.Image.FromFile(Application.StartupPath & "/Images/BadgerSystemclick.jpg")
         End Try
         sTemp = ""
 
@@ -377,7 +368,7 @@ Partial Public Class Form1a
         Try
             ImageComp = System.Drawing.Image.FromFile(sTemp)
         Catch
-            ImageComp = System.Drawing.Image.FromFile(Application.StartupPath & "\Images\BadgerSystemFrontCompPic.jpg")
+            ImageComp = System.Drawing.Image.FromFile(Application.StartupPath & "/Images/BadgerSystemFrontCompPic.jpg")
         End Try
         ' The box is passed in before its size is copied from FrontCompPicBox, so here it still
         ' has its earlier dimensions.

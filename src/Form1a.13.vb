@@ -70,7 +70,7 @@ Partial Public Class Form1a
             im2 = Image.FromFile(FrontLogo)
         Catch                                                                           'mycode workaround
             Try                                                                         'mycode workaround
-                im2 = Image.FromFile(Application.StartupPath & "\Images\BadgerSystemFrontCompPic.jpg")
+                im2 = Image.FromFile(Application.StartupPath & "/Images/BadgerSystemFrontCompPic.jpg")
             Catch                                                                       'mycode workaround
                 im2 = Nothing
             End Try                                                                     'mycode workaround
@@ -198,7 +198,7 @@ Partial Public Class Form1a
             FrontLogo = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item("FrontLogoFile")
             imFront = Image.FromFile(FrontLogo)
         Catch
-            FrontLogo = Application.StartupPath & "\Images\BadgerSystemFrontCompPic.jpg"
+            FrontLogo = Application.StartupPath & "/Images/BadgerSystemFrontCompPic.jpg"
             imFront = Image.FromFile(FrontLogo)
         End Try
         Me.EditCompPicBox.Image = imFront
@@ -213,7 +213,7 @@ Partial Public Class Form1a
             FrontLogo = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item("FrontLogoFile")
             imFront = Image.FromFile(FrontLogo)
         Catch
-            FrontLogo = Application.StartupPath & "\Images\BadgerSystemFrontCompPic.jpg"
+            FrontLogo = Application.StartupPath & "/Images/BadgerSystemFrontCompPic.jpg"
             imFront = Image.FromFile(FrontLogo)
         End Try
         Me.EditCompPicBox.Image = imFront
@@ -275,7 +275,7 @@ Partial Public Class Form1a
         ' The add-employee company list is rebuilt whether or not the update went through.
         PopulateComboBoxAddEmpCompany()
     End Sub
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackPrev.Click
         Dim myNowPos As Integer
         ' Pending edits are handled before the position changes, so they apply to the record being
         ' left.
@@ -289,7 +289,7 @@ Partial Public Class Form1a
         PreviousNextButtons()       'src 
         PopulateTextBoxes(myNowPos)   'object was reduced so populate with current record
     End Sub
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackNext.Click
         'take care of any changes saved or not
         Dim myNowPos As Integer
         Dim MaxCntr As Integer
@@ -426,7 +426,7 @@ Partial Public Class Form1a
         Else
             datarowv.Item("Middle") = "unknown"
         End If
-        myloc = Application.StartupPath & "\Images\"               'locate the image file
+        myloc = Application.StartupPath & "/Images/"               'locate the image file
         myIpic = lblAddEmpPic.Text                                      'get the file for stub txtb
         tstamp = "BadgerSystemclick.jpg" 'Get file substituted
         ' The same picture path goes into both the front and back image columns. With no picture

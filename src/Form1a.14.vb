@@ -90,7 +90,7 @@ Partial Public Class Form1a
         End If
 
         Dim stFileName As String, stFilePath As String, PicName As String
-        stFilePath = Application.StartupPath + "\Images\"
+        stFilePath = Application.StartupPath + "/Images/"
         stFileName = lblAddEmpPic.Text  'variable = object.property()
         PicName = "BadgerSystemclick.jpg"
         ' The one chosen picture is used for both the front and the back image. Without one, both

@@ -456,8 +456,10 @@ Partial Public Class Form1a
         TableStyle.MappingName = "LastName" 'sets sort sequence of DataGrid
         myGrid.DataSource = DSEmpList.Tables(0)
         myGrid.Refresh()
-        ' Expand(-1) expands every row of the DataGrid.
-        myGrid.Expand(-1)
+        ' Expands every row of the DataGrid, one at a time, as Mono's Expand does not take -1.
+        For iGridPos = 0 To DSEmpList.Tables(0).Rows.Count - 1
+            myGrid.Expand(iGridPos)
+        Next
         Cursor = Cursors.Arrow
     End Sub
     Private Sub ShowAllRecords()

@@ -105,7 +105,7 @@ Partial Public Class Form1a
         stPrintSide = "Back"
         PrintFrontNow()
     End Sub
-    Private Sub MIExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIExit.Click
+    Private Sub MIExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIExit.Click, BtnExit.Click, MenuExit.Click, MenuFileExit.Click
         End
     End Sub
 
@@ -277,7 +277,7 @@ Partial Public Class Form1a
         Dim stnewname, stImagePath, ImageFolder As String
         Dim _MsgBoxResult As VB.MsgBoxResult
         Dim ifilenames, iArray As Integer
-        ImageFolder = Application.StartupPath & "\Images\"
+        ImageFolder = Application.StartupPath & "/Images/"
         browseDialog.Title = "Find Image Source"
         browseDialog.CheckPathExists = True
         browseDialog.CheckFileExists = True
@@ -371,7 +371,7 @@ Partial Public Class Form1a
     Private Function getFolder(ByVal stFile As String) As String
         Dim iPosition, iNext, nLen As Integer
         nLen = Len(stFile)
-        Dim stSearchChar As String = "\"
+        Dim stSearchChar As String = IO.Path.DirectorySeparatorChar
         iPosition = 1
         While iPosition > 0
             ' Start looking at the next character.

@@ -43,7 +43,7 @@ Partial Public Class Form1a
         End If
 
 
-        Dim strImageLocation As String = Application.StartupPath & "\Images\"
+        Dim strImageLocation As String = Application.StartupPath & "/Images/"
         Dim img As Drawing.Image
         Dim strImageFileNameM As String
         img = Drawing.Image.FromFile(stFile)
@@ -98,7 +98,7 @@ Partial Public Class Form1a
         Dim dlg As New OpenFileDialog
         Dim stFile As String
         Dim imgImage As System.Drawing.Image
-        Dim strImageLocation As String = Application.StartupPath & "\Images\"
+        Dim strImageLocation As String = Application.StartupPath & "/Images/"
         With dlg
             .InitialDirectory = strImageLocation
             .Filter = "Jpeg Files|*.jpg|Gif Files|*.gif|Windows Bitmap Files|*.bmp"
@@ -194,14 +194,14 @@ Partial Public Class Form1a
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash, e.g. "C:\Pics\a.jpg" gives "a.jpg". With no
-    ''' backslash the loop never runs and Nothing is returned.
+    ''' Returns the text after the last directory separator, e.g. "/pics/a.jpg" gives "a.jpg". With no
+    ''' separator the loop never runs and Nothing is returned.
     ''' </summary>
     Function ExtractFileName(ByVal stF As String) As String
         Dim stT As String
         Dim i, L As Integer
         Dim stFil As String
-        Dim stS As String = "\"
+        Dim stS As String = IO.Path.DirectorySeparatorChar
         Do While InStr(stF, stS) > 0
             i = InStr(stF, stS)
             L = Len(stF)

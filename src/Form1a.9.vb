@@ -133,7 +133,7 @@ Partial Public Class Form1a
             ' also missing, the error is not caught.
             ImageSource = Bitmap.FromFile(frontimagename)
         Catch
-            frontimagename = Application.StartupPath & "\Images\BadgerSystemFrontCompPic.jpg"
+            frontimagename = Application.StartupPath & "/Images/BadgerSystemFrontCompPic.jpg"
             ImageSource = Bitmap.FromFile(frontimagename)
         End Try
         ImageTarget = MakeThumb(ImageSource, Me.FrontCompPicBox)
@@ -155,7 +155,7 @@ Partial Public Class Form1a
             ac = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1).Item("ImageFileFront")
             ImageSourceEmp = Bitmap.FromFile(ac)
         Catch
-            ac = Application.StartupPath & "\Images\BadgerSystemclick.jpg"
+            ac = Application.StartupPath & "/Images/BadgerSystemclick.jpg"
             ImageSourceEmp = System.Drawing.Bitmap.FromFile(ac)
         End Try
 

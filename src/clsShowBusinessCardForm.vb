@@ -186,7 +186,7 @@ Public Class clsShowBusinessCardForm
         ' folder. Print loads that file when Form1a is not the active form.
         GetGraphics = BCImage.GetThumbnailImage(CardWidth, CardHeight, _
         New System.Drawing.Image.GetThumbnailImageAbort(AddressOf ThumbNailAbort), IntPtr.Zero)
-        GetGraphics.Save(Windows.Forms.Application.StartupPath & "\Thumber.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        GetGraphics.Save(Windows.Forms.Application.StartupPath & "/Thumber.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         Windows.Forms.Application.DoEvents()
 
         Return GetGraphics
@@ -243,7 +243,7 @@ Public Class clsShowBusinessCardForm
         Else
             ' FromFile keeps the file open until the image is disposed, which happens after
             ' printing below.
-            Print_Image = Image.FromFile(Application.StartupPath & "\Thumber.jpg", True)
+            Print_Image = Image.FromFile(Application.StartupPath & "/Thumber.jpg", True)
         End If
 
         _Graphic.ReleaseHdc(SrcHandle)

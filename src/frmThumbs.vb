@@ -2,7 +2,7 @@ Imports System.IO
 Partial Public Class frmThumbs
 
     Dim iSize As Integer = 100
-    Dim stPath As String = Application.StartupPath & "\Images"
+    Dim stPath As String = Application.StartupPath & "/Images"
     Dim Form1 As New Form1a
     Dim picbox1 As New PictureBox
     Dim GlobPos As Integer
@@ -204,7 +204,7 @@ Partial Public Class frmThumbs
         Dim stPath, stSource, stDest, stFilename As String
         ' This local path ends with a backslash, unlike the field, so a file name can be appended
         ' directly.
-        stPath = Application.StartupPath & "\Images\"
+        stPath = Application.StartupPath & "/Images/"
         Form1.browseDialog.Title = "Find Image Source"
         Form1.browseDialog.CheckPathExists = True
         Form1.browseDialog.CheckFileExists = True

@@ -1,0 +1,133 @@
+Imports System.Data.OleDb
+Partial Public Class Form1a
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the data file beside the program, builds the data sets, adapters and command builders
+    ''' that the rest of the form reads, and shows the first profile.
+    ''' </summary>
+    Private Sub Form1a_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ConnString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\CompanyFlag.mdb"
+        connect = New OleDbConnection(ConnString)
+
+        DSGlobal = New DataSet : DSCompany = New DataSet : DSmyGrid = New DataSet
+        DSFront1 = New DataSet : DSFront2 = New DataSet : DSFront3 = New DataSet : DSFront4 = New DataSet
+        DSFront5 = New DataSet : DSFront6 = New DataSet : DSFront7 = New DataSet
+        DSBack1 = New DataSet : DSBack2 = New DataSet : DSBack3 = New DataSet : DSBack4 = New DataSet
+        DSBack5 = New DataSet : DSBack6 = New DataSet : DSBack7 = New DataSet : DSBack8 = New DataSet
+
+        command = "SELECT * FROM tblEmployee"
+        adaptor = New OleDbDataAdapter(command, connect)
+        cmdBuilder = New OleDbCommandBuilder(adaptor)
+        CommandComp = "SELECT * FROM tblCompany ORDER BY CompPos"
+        adaptorComp = New OleDbDataAdapter(CommandComp, connect)
+        cmdBuilderComp = New OleDbCommandBuilder(adaptorComp)
+
+        CommandFront1 = "SELECT * FROM tblFront1 ORDER BY CoID" : adaptorFront1 = New OleDbDataAdapter(CommandFront1, connect) : cmdBuilderFront1 = New OleDbCommandBuilder(adaptorFront1)
+        CommandFront2 = "SELECT * FROM tblFront2 ORDER BY CoID" : adaptorFront2 = New OleDbDataAdapter(CommandFront2, connect) : cmdBuilderFront2 = New OleDbCommandBuilder(adaptorFront2)
+        CommandFront3 = "SELECT * FROM tblFront3 ORDER BY CoID" : adaptorFront3 = New OleDbDataAdapter(CommandFront3, connect) : cmdBuilderFront3 = New OleDbCommandBuilder(adaptorFront3)
+        CommandFront4 = "SELECT * FROM tblFront4 ORDER BY CoID" : adaptorFront4 = New OleDbDataAdapter(CommandFront4, connect) : cmdBuilderFront4 = New OleDbCommandBuilder(adaptorFront4)
+        CommandFront5 = "SELECT * FROM tblFront5 ORDER BY CoID" : adaptorFront5 = New OleDbDataAdapter(CommandFront5, connect) : cmdBuilderFront5 = New OleDbCommandBuilder(adaptorFront5)
+        CommandFront6 = "SELECT * FROM tblFront6 ORDER BY CoID" : adaptorFront6 = New OleDbDataAdapter(CommandFront6, connect) : cmdBuilderFront6 = New OleDbCommandBuilder(adaptorFront6)
+        CommandFront7 = "SELECT * FROM tblFront7 ORDER BY CoID" : adaptorFront7 = New OleDbDataAdapter(CommandFront7, connect) : cmdBuilderFront7 = New OleDbCommandBuilder(adaptorFront7)
+        CommandBack1 = "SELECT * FROM tblBack1 ORDER BY CoID" : adaptorBack1 = New OleDbDataAdapter(CommandBack1, connect) : cmdBuilderBack1 = New OleDbCommandBuilder(adaptorBack1)
+        CommandBack2 = "SELECT * FROM tblBack2 ORDER BY CoID" : adaptorBack2 = New OleDbDataAdapter(CommandBack2, connect) : cmdBuilderBack2 = New OleDbCommandBuilder(adaptorBack2)
+        CommandBack3 = "SELECT * FROM tblBack3 ORDER BY CoID" : adaptorBack3 = New OleDbDataAdapter(CommandBack3, connect) : cmdBuilderBack3 = New OleDbCommandBuilder(adaptorBack3)
+        CommandBack4 = "SELECT * FROM tblBack4 ORDER BY CoID" : adaptorBack4 = New OleDbDataAdapter(CommandBack4, connect) : cmdBuilderBack4 = New OleDbCommandBuilder(adaptorBack4)
+        CommandBack5 = "SELECT * FROM tblBack5 ORDER BY CoID" : adaptorBack5 = New OleDbDataAdapter(CommandBack5, connect) : cmdBuilderBack5 = New OleDbCommandBuilder(adaptorBack5)
+        CommandBack6 = "SELECT * FROM tblBack6 ORDER BY CoID" : adaptorBack6 = New OleDbDataAdapter(CommandBack6, connect) : cmdBuilderBack6 = New OleDbCommandBuilder(adaptorBack6)
+        CommandBack7 = "SELECT * FROM tblBack7 ORDER BY CoID" : adaptorBack7 = New OleDbDataAdapter(CommandBack7, connect) : cmdBuilderBack7 = New OleDbCommandBuilder(adaptorBack7)
+        CommandBack8 = "SELECT * FROM tblBack8 ORDER BY CoID" : adaptorBack8 = New OleDbDataAdapter(CommandBack8, connect) : cmdBuilderBack8 = New OleDbCommandBuilder(adaptorBack8)
+
+        ReDim DSFrontArray(6), CommandFrontArray(6), AdaptorFrontArray(6), cmdBuilderFrontArray(6), lblFrontArray(6)
+        ReDim DSBackArray(7), CommandBackArray(7), AdaptorBackArray(7), cmdBuilderBackArray(7), lblBackArray(7)
+
+        FillDataSet()
+        PopulateComboBoxAddEmpCompany()
+        AddMenuCompanies()
+        ShowAllRecords()
+
+        AddHandler txtLastName.TextChanged, AddressOf txtLastName_TextChanged
+        AddHandler txtFirstName.TextChanged, AddressOf txtFirstName_TextChanged
+        AddHandler txtMI.TextChanged, AddressOf txtMI_TextChanged
+        AddHandler txtTelNumber.TextChanged, AddressOf txtTelNumber_TextChanged
+        AddHandler txtDL.TextChanged, AddressOf txtDL_TextChanged
+        AddHandler txtCompanyNumber.TextChanged, AddressOf txtCoID_TextChanged
+        AddHandler txtDivision.TextChanged, AddressOf txtDivision_TextChanged
+        AddHandler txtPosition1.TextChanged, AddressOf txtPosition1_TextChanged
+        AddHandler txtDate.TextChanged, AddressOf txtDate_TextChanged
+        AddHandler txtTitle1.TextChanged, AddressOf txtTitle1_TextChanged
+        AddHandler txtEMail.TextChanged, AddressOf txtEMail_TextChanged
+    End Sub
+
+    ''' <summary>
+    ''' Sets d to the default badge expiry date: one year from today.
+    ''' </summary>
+    Private Sub GetDateYear(ByRef d As Date)
+        d = DateAdd(DateInterval.Year, 1, Today)
+    End Sub
+
+    Private Sub ClearNewEmployeeTab()
+        TxtAddEmpLastName.Text = ""
+        TxtAddEmpFirstName.Text = ""
+        TxtAddEmpMI.Text = ""
+        TxtAddEmpTitle.Text = ""
+        TxtAddEmpPosition.Text = ""
+        TxtAddEmpDivision.Text = ""
+        TxtAddEmpDLNum.Text = ""
+        TxtAddEmpCoID.Text = ""
+        TxtAddEmpTelExt.Text = ""
+        TxtAddEmpEMail.Text = ""
+        TxtAddEmpExpDate.Text = ""
+        PictureBoxAddEmp.Image = Nothing
+        lblAddEmpPic.Text = ""
+        lblAddEmpRtClick.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the "Trial Version" label shown and in front, centred on the print panel.
+    ''' </summary>
+    Private Sub TrialLabel()
+        lblTrial.Left = (PanelPrint.Width - lblTrial.Width) \ 2
+        lblTrial.Top = (PanelPrint.Height - lblTrial.Height) \ 2
+        lblTrial.Visible = True
+        lblTrial.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' Multiplies the company's print scale by x and y, saves it and redraws the preview.
+    ''' </summary>
+    Private Sub SizePrintAdjust(ByVal x As Single, ByVal y As Single)
+        DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintX") = DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintX") * x
+        DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintY") = DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintY") * y
+        SavePrintScale()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the print scale so the printed side is ID-1 card size, 3.375 by 2.125 inches, at one
+    ''' hundredth of an inch to a panel pixel.
+    ''' </summary>
+    Private Sub SizePrintCreditCard()
+        Dim pSide As Panel = Panel3
+        If stPrintSide = "Front" Then pSide = Panel2
+        DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintX") = 337.5 / pSide.Width
+        DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintY") = 212.5 / pSide.Height
+        SavePrintScale()
+    End Sub
+
+    Private Sub SavePrintScale()
+        adaptorComp.UpdateCommand = cmdBuilderComp.GetUpdateCommand
+        Try
+            adaptorComp.Update(DSCompany.Tables(0))
+        Catch ex As Exception
+            HandleExceptions(ex)
+        End Try
+        btnRefresh_Click(btnRefresh, EventArgs.Empty)
+    End Sub
+
+End Class

@@ -1,0 +1,99 @@
+' Starts the program's main window on a fresh data file and answers its modal boxes.
+Public Module Harness
+    Public ReadOnly DataFile As String = IO.Path.Combine(Application.StartupPath, "CompanyFlag.mdb")
+    ''' <summary>Captions of the modal boxes answered since the last StartProgram.</summary>
+    Public ReadOnly Answered As New List(Of String)
+    Private ReadOnly Answers As New Queue(Of Func(Of Form, DialogResult))
+    Private WithEvents Ticker As New Timer With {.Interval = 50}
+
+    ''' <summary>Starts Form1a as the program does, on a data file made from the shipped script.</summary>
+    Public Function StartProgram(Optional ByVal keepData As Boolean = False) As Form1a
+        CloseAll()
+        If Not keepData AndAlso IO.File.Exists(DataFile) Then IO.File.Delete(DataFile)
+        Answered.Clear()
+        Answers.Clear()
+        ' The pointer is kept off the window, as a hover repaint from DoEvents can stall Mono's drawing.
+        Cursor.Position = New Point(0, 0)
+        Dim f As New Form1a
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Public Sub CloseAll()
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>Queues answers for the next modal boxes, in order.</summary>
+    Public Sub Answer(ByVal ParamArray results() As DialogResult)
+        For Each r As DialogResult In results
+            Dim result As DialogResult = r
+            Answers.Enqueue(Function(box As Form) result)
+        Next
+        Ticker.Start()
+    End Sub
+
+    ''' <summary>Queues an action for the next modal box; it returns the answer.</summary>
+    Public Sub AnswerWith(ByVal act As Func(Of Form, DialogResult))
+        Answers.Enqueue(act)
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        If Answers.Count = 0 Then Ticker.Stop() : Return
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible Then
+                Answered.Add(f.Text)
+                f.DialogResult = Answers.Dequeue()(f)
+                Return
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Sets a Friend field of the program's form from outside, as the form's own code would.</summary>
+    Public Function Field(ByVal f As Form1a, ByVal name As String) As Object
+        Return GetType(Form1a).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+    End Function
+
+    Public Sub Check(ByVal condition As Boolean, ByVal message As String)
+        If Not condition Then Throw New Exception(message)
+    End Sub
+
+    Public Sub Same(ByVal expected As Object, ByVal actual As Object, ByVal what As String)
+        If Not Object.Equals(expected, actual) Then Throw New Exception(what & ": expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")
+    End Sub
+
+    ''' <summary>Runs one SQL statement on the data file, for setting up a test's data.</summary>
+    Public Sub Sql(ByVal text As String)
+        Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DataFile)
+            c.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(text, c)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Function Scalar(ByVal text As String) As Object
+        Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DataFile)
+            c.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand(text, c)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>The child process of the Exit test: starts the program and clicks the named Exit.</summary>
+    Public Function ExitChild(ByVal control As String) As Integer
+        Dim f As Form1a = StartProgram()
+        Select Case control
+            Case "BtnExit" : f.BtnExit.PerformClick()
+            Case "MenuExit" : f.MenuExit.PerformClick()
+            Case "MenuFileExit" : f.MenuFileExit.PerformClick()
+            Case Else : f.MIExit.PerformClick()
+        End Select
+        Console.WriteLine("still running")
+        Return 3
+    End Function
+End Module

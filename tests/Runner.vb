@@ -9,7 +9,7 @@ Public Module Runner
         For Each t As Type In GetType(Runner).Assembly.GetTypes()
             If Not t.Name.EndsWith("Tests") Then Continue For
             For Each m As MethodInfo In t.GetMethods(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                If args.Length > 0 AndAlso Not m.Name.Contains(args(0)) Then Continue For
+                If args.Length > 0 AndAlso Not (t.Name & "." & m.Name).Contains(args(0)) Then Continue For
                 Try
                     m.Invoke(Activator.CreateInstance(t), Nothing)
                     passed += 1

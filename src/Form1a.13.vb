@@ -306,7 +306,7 @@ Partial Public Class Form1a
         End If
         PreviousNextButtons()   'Bounce off ends
     End Sub
-    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         Dim AddressPK As Integer
         ' The update targets the ID key of the current row.
         AddressPK = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1).Item("ID")
@@ -396,10 +396,10 @@ Partial Public Class Form1a
             datarowv.Item("CoIDNumber") = "unknown"
         End If
         GetDateYear(testdate)
-        If Len(Me.txtDate.Text) > 0 Then
+        If Len(Me.TxtAddEmpExpDate.Text) > 0 Then
             Try
                 ' If the text won't convert to the column type, today's date is stored instead.
-                datarowv.Item("ExpDate") = txtDate.Text
+                datarowv.Item("ExpDate") = TxtAddEmpExpDate.Text
             Catch
                 datarowv.Item("ExpDate") = Today
             End Try

@@ -58,11 +58,11 @@ Partial Public Class Form1a
         End If
 
         Call GetDateYear(dateNow)  'not usefull now because no date variables
-        If Len(txtDate.Text) > 0 Then
+        If Len(TxtAddEmpExpDate.Text) > 0 Then
             ' If the text cannot be converted for the ExpDate column, the assignment throws and
             ' today's date is stored instead.
             Try
-                newRowPick("ExpDate") = txtDate.Text
+                newRowPick("ExpDate") = TxtAddEmpExpDate.Text
             Catch
                 newRowPick("ExpDate") = Today
             End Try

@@ -130,4 +130,35 @@ Partial Public Class Form1a
         btnRefresh_Click(btnRefresh, EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' Opens the shown profile's boxes for editing: the reverse of what UpdateDB does at its end.
+    ''' </summary>
+    Private Sub BtnEditEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEditEmp.Click
+        txtLastName.Enabled = True
+        txtFirstName.Enabled = True
+        txtMI.Enabled = True
+        txtTelNumber.Enabled = True
+        txtDL.Enabled = True
+        txtCompanyNumber.Enabled = True
+        txtDivision.Enabled = True
+        txtPosition1.Enabled = True
+        txtDate.Enabled = True
+        txtTitle1.Enabled = True
+        txtEMail.Enabled = True
+        btnUpdate.Enabled = True
+        BtnEditEmp.Enabled = False
+    End Sub
+
+    Private Sub BtnAddEmpDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddEmpDone.Click
+        SaveNewEmployee3()
+    End Sub
+
+    Private Sub BtnAddEmpAbort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddEmpAbort.Click
+        ClearNewEmployeeTab()
+    End Sub
+
+    Private Sub MIAddEmpAddPic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIAddEmpAddPic.Click
+        PicBoxUpdate(PictureBoxAddEmp)
+    End Sub
+
 End Class

@@ -46,15 +46,39 @@ Public Module Harness
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible Then
                 Answered.Add(f.Text)
-                f.DialogResult = Answers.Dequeue()(f)
+                Dim result As DialogResult = Answers.Dequeue()(f)
+                If result <> DialogResult.None Then f.DialogResult = result
                 Return
             End If
         Next
     End Sub
 
-    ''' <summary>Sets a Friend field of the program's form from outside, as the form's own code would.</summary>
-    Public Function Field(ByVal f As Form1a, ByVal name As String) As Object
-        Return GetType(Form1a).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+    ''' <summary>Answers the next file dialog as a user does: types the file name and clicks Open.</summary>
+    Public Sub PickFile(ByVal path As String)
+        AnswerWith(Function(box As Form)
+                       ' Lets the dialog finish its thumbnails first: closing it during them stalls Mono.
+                       Dim shown As Stopwatch = Stopwatch.StartNew()
+                       While shown.ElapsedMilliseconds < 1500
+                           Application.DoEvents()
+                           Threading.Thread.Sleep(20)
+                       End While
+                       For Each c As Control In AllControls(box)
+                           If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = path
+                       Next
+                       For Each c As Control In AllControls(box)
+                           If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Open" Then CType(c, Button).PerformClick()
+                       Next
+                       Return DialogResult.None
+                   End Function)
+    End Sub
+
+    Private Function AllControls(ByVal parent As Control) As List(Of Control)
+        Dim all As New List(Of Control)
+        For Each c As Control In parent.Controls
+            all.Add(c)
+            all.AddRange(AllControls(c))
+        Next
+        Return all
     End Function
 
     Public Sub Check(ByVal condition As Boolean, ByVal message As String)

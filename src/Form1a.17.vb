@@ -349,7 +349,7 @@ Partial Public Class Form1a
                 iGlobPos = 1
         End Select
         PopulateCompanyTextBoxes(iCompPos)
-        PopulateTextBoxes(iGlobPos)
+        PopulateTextBoxes(iGlobPos - 1)
 
     End Sub
     ''' <summary>

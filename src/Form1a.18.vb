@@ -161,4 +161,54 @@ Partial Public Class Form1a
         PicBoxUpdate(PictureBoxAddEmp)
     End Sub
 
+    ''' <summary>
+    ''' Adds the Add New Company tab's company, with its fifteen label rows, unless its name is in use.
+    ''' </summary>
+    Private Sub btnAddCompDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddCompDone.Click
+        Dim stCompany As String = If(Len(txtAddCompName.Text) > 0, txtAddCompName.Text, "Unknown")
+        If Not VerifyAddCompanyName(stCompany) Then
+            MsgBox("Company Name '" & stCompany & "' already in use. Please select a new Company Name.", MsgBoxStyle.Critical, "Redundancy")
+            txtAddCompName.Text = ""
+            txtAddCompName.Focus()
+            Return
+        End If
+        Dim iLogoHeight As Integer = 50
+        If IsNumeric(txtAddCompImageHeight.Text) Then iLogoHeight = CInt(txtAddCompImageHeight.Text)
+        Dim rowNewComp As DataRow = DSCompany.Tables(0).NewRow()
+        rowNewComp.Item("CompanyName") = stCompany
+        rowNewComp.Item("AddressStreet") = If(Len(txtAddCompStreet.Text) > 0, txtAddCompStreet.Text, "Unknown")
+        rowNewComp.Item("AddressPOBox") = If(Len(txtAddCompPOBox.Text) > 0, txtAddCompPOBox.Text, "Unknown")
+        rowNewComp.Item("AddressCity") = If(Len(txtAddCompCity.Text) > 0, txtAddCompCity.Text, "Unknown")
+        rowNewComp.Item("AddressState") = If(Len(txtAddCompState.Text) > 0, txtAddCompState.Text, "Unknown")
+        rowNewComp.Item("AddressZip") = If(Len(txtAddCompZip.Text) > 0, txtAddCompZip.Text, "Unknown")
+        rowNewComp.Item("AddressFloor") = If(Len(txtAddCompFloor.Text) > 0, txtAddCompFloor.Text, "Unknown")
+        rowNewComp.Item("Website") = If(Len(txtAddCompWebSite.Text) > 0, txtAddCompWebSite.Text, "Unknown")
+        rowNewComp.Item("PhoneNumber") = If(Len(txtAddCompPhone.Text) > 0, txtAddCompPhone.Text, "Unknown")
+        rowNewComp.Item("EMail") = If(Len(txtAddCompEMail.Text) > 0, txtAddCompEMail.Text, "Unknown")
+        rowNewComp.Item("Division") = txtAddCompDivision.Text
+        rowNewComp.Item("FrontLogoFile") = txtAddCompImage.Text
+        rowNewComp.Item("BackLogoFile") = txtAddCompImage.Text
+        rowNewComp.Item("FrontLogoHeight") = iLogoHeight
+        rowNewComp.Item("BackLogoHeight") = iLogoHeight
+        rowNewComp.Item("CompPos") = DSCompany.Tables(0).Rows.Count + 1
+        rowNewComp.Item("PrintX") = 1
+        rowNewComp.Item("PrintY") = 1
+        rowNewComp.Item("FrontEmpPicWidth") = 200
+        rowNewComp.Item("IDBGColorFront") = "System.Windows.Forms.ColorDialog,  Color: Color [White]"
+        rowNewComp.Item("IDBGColorBack") = "System.Windows.Forms.ColorDialog,  Color: Color [White]"
+        DSCompany.Tables(0).Rows.Add(rowNewComp)
+        Try
+            adaptorComp.Update(DSCompany.Tables(0))
+        Catch ex As Exception
+            HandleExceptions(ex)
+        End Try
+        DSCompany.Clear()
+        adaptorComp.Fill(DSCompany)
+        AddNewLabelTables(stCompany)
+        ClearAddCompany()
+        PopulateComboBoxAddEmpCompany()
+        MICompany0.MenuItems.Clear()
+        AddMenuCompanies()
+    End Sub
+
 End Class

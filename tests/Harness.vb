@@ -53,6 +53,15 @@ Public Module Harness
         Next
     End Sub
 
+    ''' <summary>
+    ''' Clicks an item of a right-click menu as opened on the control. Opening the menu for real
+    ''' blocks in Mono's popup loop, so the menu's source control is set as opening it would.
+    ''' </summary>
+    Public Sub RightClick(ByVal menu As ContextMenu, ByVal control As Control, ByVal item As MenuItem)
+        GetType(ContextMenu).GetField("src_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(menu, control)
+        item.PerformClick()
+    End Sub
+
     ''' <summary>Answers the next file dialog as a user does: types the file name and clicks Open.</summary>
     Public Sub PickFile(ByVal path As String)
         AnswerWith(Function(box As Form)

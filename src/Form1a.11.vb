@@ -523,19 +523,18 @@ Partial Public Class Form1a
         End Try
     End Sub
     Private Sub UpdatePanelBG()
-        ' Same two-step lookup as UpdateBackPanelBG, but no dialog is shown, so the parsed colour
-        ' is stored back.
+        ' Same two-step lookup as UpdateBackPanelBG, for the front's colour.
         Dim iCompPos As Integer = CInt(DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("CompanyID"))
         Dim iDSColorID As Integer = CInt(DSCompany.Tables(0).Rows(iCompPos - 1).Item("CompanyID"))
         Dim stIDBGColor As String
         Dim clrDefault As Color
         Dim stColor As String
-        stIDBGColor = DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColor")
+        stIDBGColor = DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorFront")
         Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
+        Me.ColorDialog.ShowDialog()
         clrDefault = Me.ColorDialog.Color
-        ' Stored as the ToArgb number in text; opaque black, for example, becomes "-16777216".
-        stColor = CStr(clrDefault.ToArgb)
-        DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColor") = stColor
+        stColor = CStr(Me.ColorDialog.ToString)
+        DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorFront") = stColor
 
         adaptorComp.UpdateCommand = cmdBuilderComp.GetUpdateCommand()
         'Update the DataSet.

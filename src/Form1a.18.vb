@@ -211,4 +211,32 @@ Partial Public Class Form1a
         AddMenuCompanies()
     End Sub
 
+    ''' <summary>
+    ''' Changes the background colour of the badge side whose label was right-clicked.
+    ''' </summary>
+    Private Sub MIFrontBGColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIFrontBGColor.Click
+        If InStr(ContextMenuLabel.SourceControl.Name, "Back") Then
+            UpdateBackPanelBG()
+        Else
+            UpdatePanelBG()
+        End If
+        PopulateTextBoxes(iGlobPos - 1)
+    End Sub
+
+    ''' <summary>
+    ''' Steps the height box of the right-clicked logo; the box's own handler resizes and caps it.
+    ''' </summary>
+    Private Sub MIPicHeight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIPicHeightLarger.Click, MIPicHeightSmaller.Click
+        Dim iStep As Integer = If(sender Is MIPicHeightLarger, 10, -10)
+        If ContextMenuPicBox.SourceControl Is BackCompPicBox Or ContextMenuPicBox.SourceControl Is Panel3 Then
+            txtBackCompLogoHeight.Text = Val(txtBackCompLogoHeight.Text) + iStep
+        ElseIf ContextMenuPicBox.SourceControl Is PictureBoxAddCompLogo Then
+            txtAddCompImageHeight.Text = Val(txtAddCompImageHeight.Text) + iStep
+        Else
+            txtCompanyFrontLogoHeight.Text = Val(txtCompanyFrontLogoHeight.Text) + iStep
+            FrontCompPicBox.Height = CInt(txtCompanyFrontLogoHeight.Text)
+            SizeFrontLabels()
+        End If
+    End Sub
+
 End Class

@@ -74,14 +74,27 @@ Public Module Harness
                        For Each c As Control In AllControls(box)
                            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = path
                        Next
-                       For Each c As Control In AllControls(box)
-                           If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Open" Then CType(c, Button).PerformClick()
-                       Next
+                       ClickButton(box, "Open")
                        Return DialogResult.None
                    End Function)
     End Sub
 
-    Private Function AllControls(ByVal parent As Control) As List(Of Control)
+    ''' <summary>Types text into a box as keystrokes, over what is selected in it.</summary>
+    Public Sub TypeInto(ByVal box As TextBox, ByVal text As String)
+        Dim wndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each ch As Char In text
+            wndProc.Invoke(box, New Object() {Message.Create(box.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+        Next
+    End Sub
+
+    ''' <summary>Clicks the button of a modal box whose text, less its "&amp;", is the given one.</summary>
+    Public Sub ClickButton(ByVal box As Form, ByVal text As String)
+        For Each c As Control In AllControls(box)
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then CType(c, Button).PerformClick() : Return
+        Next
+    End Sub
+
+    Public Function AllControls(ByVal parent As Control) As List(Of Control)
         Dim all As New List(Of Control)
         For Each c As Control In parent.Controls
             all.Add(c)

@@ -2,6 +2,7 @@
 # Builds and starts the badge designer: on $DISPLAY when set, else under Xvfb.
 set -euo pipefail
 cd "$(dirname "$0")"
+bash stubs/printer.sh
 dotnet build src/WindowsApplication1.vbproj -nologo -v q
 cd src/bin/Debug/net48
 if [ -n "${DISPLAY:-}" ]; then

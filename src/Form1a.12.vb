@@ -232,8 +232,7 @@ Partial Public Class Form1a
 
         ' This copies the whole client area from the screen at 0,0, not just PanelPrint. Anything
         ' still visible, or any window lying over the form, ends up in the printed image.
-        BitBlt(hdcDest, iSourceX, iSourceY, iWidth, iHeight, _
-           hdcSrc, 0, 0, SRCCOPY)
+        Graphics.FromImage(destImage).CopyFromScreen(Me.PointToScreen(New Point(0, 0)), New Point(iSourceX, iSourceY), New Size(iWidth, iHeight))
 
         ' Clone the image and release the bitmap context from
         ' the bitmap and the screen

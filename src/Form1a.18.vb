@@ -239,4 +239,70 @@ Partial Public Class Form1a
         End If
     End Sub
 
+    ''' <summary>
+    ''' Enters print mode with a preview of one side of the badge at the company's print scale: the
+    ''' mirror of what CleanUpAfterFrontPrint restores.
+    ''' </summary>
+    Private Sub PreviewPrint(ByVal stSide As String)
+        stPrintSide = stSide
+        SummarySave = CheckBoxSummary.Checked
+        CheckBoxSummary.Checked = False
+        CheckBoxSummary.Visible = False
+        TabControlMain.Visible = False
+        Me.BackColor = Color.White
+        BtnExit.Visible = False
+        lblfind.Visible = False
+        txtFind.Visible = False
+        lbliComp.Visible = False
+        PanelPrint.Visible = True
+        If stPrintSide = "Front" Then
+            SizeFrontNow(DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintX"), DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintY"))
+        Else
+            SizeBackNow(DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintX"), DSCompany.Tables(0).Rows(iCompPos - 1).Item("PrintY"))
+        End If
+        TrialLabel()
+        EnableButtonBar()
+    End Sub
+
+    Private Sub btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn.Click, MenuFilePrintPreview.Click
+        PreviewPrint("Front")
+    End Sub
+
+    Private Sub BtnBackCreditCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBackCreditCard.Click, MenuFilePrintPreviewBack.Click
+        PreviewPrint("Back")
+    End Sub
+
+    Private Sub MenuFilePrintFront_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFilePrintFront.Click
+        btnPrintModePrintFront_Click(sender, e)
+    End Sub
+
+    Private Sub MenuFilePrintBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFilePrintBack.Click
+        btnPrintModePrintBack_Click(sender, e)
+    End Sub
+
+    Private Sub AbortPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintModeAbort.Click, MIAbortPrint.Click, MenuFileAbortPrint.Click
+        CleanUpAfterFrontPrint()
+    End Sub
+
+    ''' <summary>
+    ''' The print panel's right-click Resize items: each scales the print by the share it names; a
+    ''' tweak is a one per cent step.
+    ''' </summary>
+    Private Sub MIPrintResize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIPrintLarger10.Click, MIPrintLarger20.Click, MIPrintLarger50.Click, MIPrintLarger100.Click, MIPrintLarger200.Click, MIPrintLargerTweak.Click, MIPrintSmaller10.Click, MIPrintSmaller20.Click, MIPrintSmaller50.Click, MIPrintSmallerTweak.Click
+        Dim factor As Single
+        Select Case True
+            Case sender Is MIPrintLarger10 : factor = 1.1
+            Case sender Is MIPrintLarger20 : factor = 1.2
+            Case sender Is MIPrintLarger50 : factor = 1.5
+            Case sender Is MIPrintLarger100 : factor = 2
+            Case sender Is MIPrintLarger200 : factor = 3
+            Case sender Is MIPrintLargerTweak : factor = 1.01
+            Case sender Is MIPrintSmaller10 : factor = 0.9
+            Case sender Is MIPrintSmaller20 : factor = 0.8
+            Case sender Is MIPrintSmaller50 : factor = 0.5
+            Case Else : factor = 0.99
+        End Select
+        SizePrintAdjust(factor, factor)
+    End Sub
+
 End Class

@@ -8,6 +8,7 @@ if ! dpkg -s $need >/dev/null 2>&1; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
+bash stubs/printer.sh
 dotnet build tests/BadgeTests.vbproj -nologo -v q
 cd tests/bin/Debug/net48
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono BadgeTests.exe "$@"

@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Printer stand-in: Debian's CUPS with the cups-pdf driver as the default printer "PDF". Each job
+# printed to it becomes a PDF file in the printing user's ~/PDF (for root: /root/PDF).
+set -euo pipefail
+pkgs="cups-daemon cups-client printer-driver-cups-pdf"
+if ! dpkg -s $pkgs >/dev/null 2>&1; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends $pkgs >/dev/null
+fi
+pgrep -x cupsd >/dev/null || cupsd
+for i in $(seq 40); do lpstat -r >/dev/null 2>&1 && break; sleep 0.25; done
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
+lpadmin -d PDF

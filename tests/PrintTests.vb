@@ -1,0 +1,86 @@
+Public Class PrintTests
+    Private Shared ReadOnly PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    ''' <summary>Starts the program in a window large enough to show the print panel.</summary>
+    Private Shared Function StartLarge(Optional ByVal keepData As Boolean = False) As Form1a
+        Dim f As Form1a = StartProgram(keepData)
+        f.Location = New Point(0, 0)
+        f.ClientSize = New Size(900, 640)
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Waits for the printer stand-in to write a PDF that was not in its folder before.</summary>
+    Friend Shared Function NewPdf(ByVal before As HashSet(Of String)) As String
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While sw.ElapsedMilliseconds < 30000
+            If IO.Directory.Exists(PdfFolder) Then
+                For Each pdf As String In IO.Directory.GetFiles(PdfFolder, "*.pdf")
+                    If Not before.Contains(pdf) AndAlso New IO.FileInfo(pdf).Length > 5000 Then Return pdf
+                Next
+            End If
+            Threading.Thread.Sleep(250)
+        End While
+        Throw New Exception("no new PDF in " & PdfFolder)
+    End Function
+
+    Friend Shared Function PdfsNow() As HashSet(Of String)
+        If Not IO.Directory.Exists(PdfFolder) Then Return New HashSet(Of String)
+        Return New HashSet(Of String)(IO.Directory.GetFiles(PdfFolder, "*.pdf"))
+    End Function
+
+    Public Sub PreviewOfEachSideShowsTheBadgeAtItsScaleWithTrialVersion()
+        Dim f As Form1a = StartLarge()
+        f.btn.PerformClick()
+        Check(f.PanelPrint.Visible AndAlso Not f.TabControlMain.Visible, "print mode")
+        Same(f.Panel2.Width, f.PanelPrint.Width, "front at scale 1")
+        Same(f.lblFront7.Text, f.lblPrint7.Text, "front label copied")
+        Check(f.lblTrial.Visible AndAlso f.PanelPrint.Controls.GetChildIndex(f.lblTrial) = 0, "Trial Version in front")
+        Check(f.btnSmaller.Enabled AndAlso f.BtnPrintModeAbort.Enabled, "print buttons on")
+        f.MenuFilePrintPreviewBack.PerformClick()
+        Same(f.Panel3.Width, f.PanelPrint.Width, "back at scale 1")
+        Same(f.lblBack2.Text, f.lblPrint2.Text, "back labels copied")
+        Check(f.lblTrial.Visible, "Trial Version on the back")
+    End Sub
+
+    Public Sub ResizingChangesThePreviewAndIsKept()
+        Dim f As Form1a = StartLarge()
+        f.btn.PerformClick()
+        Dim width As Integer = f.PanelPrint.Width
+        f.btnLarger.PerformClick()
+        Same(CInt(width * 1.1), f.PanelPrint.Width, "Size(+)")
+        RightClick(f.ContextMenuPrint, f.PanelPrint, f.MIPrintSmaller50)
+        Same(CInt(width * 1.1 * 0.5), f.PanelPrint.Width, "Smaller 50%")
+        Check(f.lblTrial.Visible, "Trial Version stays")
+        f.btnDefault.PerformClick()
+        Same(337.5 / f.Panel2.Width, CDbl(Scalar("SELECT PrintX FROM tblCompany")), "Default Size is card size")
+        f.btnSmaller.PerformClick()
+        f = StartLarge(keepData:=True)
+        f.btn.PerformClick()
+        Check(Math.Abs(337.5 * 0.9 - f.PanelPrint.Width) <= 1, "scale kept after a restart: " & f.PanelPrint.Width)
+    End Sub
+
+    Public Sub AbortReturnsToTheTabs()
+        Dim f As Form1a = StartLarge()
+        For Each abort As Action In {Sub() f.BtnPrintModeAbort.PerformClick(), Sub() f.MenuFileAbortPrint.PerformClick(),
+                                     Sub() RightClick(f.ContextMenuPrint, f.PanelPrint, f.MIAbortPrint)}
+            f.btn.PerformClick()
+            abort()
+            Check(f.TabControlMain.Visible AndAlso Not f.PanelPrint.Visible, "back to the tabs")
+            Check(f.CheckBoxSummary.Checked AndAlso f.txtFind.Visible, "summary setting and search restored")
+        Next
+    End Sub
+
+    Public Sub PrintingEachSideWritesAPdf()
+        Dim f As Form1a = StartLarge()
+        For Each print As MenuItem In {f.MenuFilePrintFront, f.MenuFilePrintBack}
+            Dim before As HashSet(Of String) = PdfsNow()
+            Answered.Clear()
+            Answer(DialogResult.OK)
+            print.PerformClick()
+            Same("Print", String.Join("|", Answered), "print dialog")
+            NewPdf(before)
+            Check(f.TabControlMain.Visible, "back to the tabs after printing")
+        Next
+    End Sub
+End Class

@@ -8,5 +8,5 @@ cd src/bin/Debug/net48
 if [ -n "${DISPLAY:-}" ]; then
   MONO_IOMAP=all exec mono WindowsApplication1.exe
 else
-  MONO_IOMAP=all exec xvfb-run -a -s "-screen 0 1280x1024x24" mono WindowsApplication1.exe
+  MONO_IOMAP=all exec xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & sleep 1; exec mono WindowsApplication1.exe'
 fi

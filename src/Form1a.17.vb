@@ -179,7 +179,7 @@ Partial Public Class Form1a
         Top1 = Panel3.Top
 
         ' &HCC0020 is the GDI SRCCOPY raster operation, a straight pixel copy.
-        BitBlt(dc, 0, 0, iWidth, iHeight, cdc, 0, 0, &HCC0020)
+        Graphics.FromImage(bm).CopyFromScreen(AnyControl.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(iWidth, iHeight))
         ' Cloned before the device contexts are released and the bitmap is disposed, so the
         ' returned image outlives them.
         IReturn = bm.Clone

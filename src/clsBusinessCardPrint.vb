@@ -92,8 +92,7 @@ Public Class clsBusinessCardPrint
         Dim Width As Integer = PanelToPrint.ClientRectangle.Width
         Dim Height As Integer = PanelToPrint.ClientRectangle.Height
 
-        BitBlt(DestHandle, 0, 0, Width + 8, Height + 8, SrcHandle, _
-               -2, -2, CInt(&HCC0020))
+        Graphics.FromImage(PanelImage).CopyFromScreen(PanelToPrint.PointToScreen(New Point(-2, -2)), New Point(0, 0), New Size(Width + 8, Height + 8))
 
         ' The clone outlives PanelImage and is disposed only after PrintDoc.Print returns, so
         ' PrintPage has to run within this call.

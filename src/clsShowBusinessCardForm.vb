@@ -173,7 +173,7 @@ Public Class clsShowBusinessCardForm
         DestHandle = gr1.GetHdc
 
         ' &HCC0020 is the GDI SRCCOPY code, so the source pixels are copied unchanged.
-        BitBlt(DestHandle, 0, 0, Width, Height, SrcHandle, 0, 0, CInt(&HCC0020))
+        Graphics.FromImage(PanelImage).CopyFromScreen(AnyControl.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(Width, Height))
 
         BCImage = PanelImage.Clone
         _Graphic.ReleaseHdc(SrcHandle)
@@ -233,8 +233,7 @@ Public Class clsShowBusinessCardForm
         SrcHandle = _Graphic.GetHdc
         DestHandle = gr1.GetHdc
 
-        BitBlt(DestHandle, 0, 0, Width, Height, SrcHandle, _
-               0, 0, CInt(&HCC0020))
+        Graphics.FromImage(PanelImage).CopyFromScreen(PanelToShow.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(Width, Height))
 
         ' When Form1a is active, the fresh capture is printed. Otherwise the Thumber.jpg written
         ' by GetGraphics is used, so CreateForm has to run before this.

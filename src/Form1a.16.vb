@@ -358,7 +358,7 @@ Partial Public Class Form1a
         If dlgbrowse.ShowDialog = DialogResult.OK Then
             stImage = dlgbrowse.FileName
             ' Opens the chosen file with whatever program is registered for its extension.
-            Process.Start(stImage)
+            Process.Start("xdg-open", """" & stImage & """")
         End If
 
     End Sub

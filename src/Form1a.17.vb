@@ -121,7 +121,7 @@ Partial Public Class Form1a
         Dim strPath As String
         strPath = DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("ImageFileFront")
         Try
-            Process.Start(strPath)
+            Process.Start("xdg-open", """" & strPath & """")
         Catch
             MsgBox("Cannot Access image.", MsgBoxStyle.Critical, "Error")
 

@@ -264,7 +264,7 @@ Partial Public Class frmThumbs
         picbox = ContextMenuThumbs.SourceControl
         ' Tag holds the full path, so the image opens in the program associated with its file
         ' type.
-        Process.Start(CStr(picbox.Tag))
+        Process.Start("xdg-open", """" & CStr(picbox.Tag) & """")
 
     End Sub
 
@@ -318,9 +318,9 @@ Partial Public Class frmThumbs
         objForm1PicBox = Form1.FrontEmpPicBox
 
         ' The picture box comes from the Form1a created with this form, while the update goes to
-        ' whatever form is active after closing. CType throws if that form is not a Form1a.
+        ' the program's open main window, named Form1a.
         Me.Close()
-        Form1 = CType(ActiveForm, Form1a)
+        Form1 = CType(Application.OpenForms("Form1a"), Form1a)
         Form1.ThumbsPBUpdate(objForm1PicBox, stSelectedImage, GlobPos)
 
     End Sub

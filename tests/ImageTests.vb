@@ -1,0 +1,137 @@
+Public Class ImageTests
+    Private Shared ReadOnly ImagesFolder As String = IO.Path.Combine(Application.StartupPath, "Images")
+
+    ''' <summary>A picture in the temporary folder, with a name of its own.</summary>
+    Private Shared Function NewPicture() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "img" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".jpg")
+        Using b As New Bitmap(60, 40)
+            b.Save(path, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return path
+    End Function
+
+    Private Shared Function OpenThumbs(ByVal f As Form1a) As frmThumbs
+        f.MIView.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of frmThumbs)().Single()
+    End Function
+
+    Private Shared Function Thumbs(ByVal t As frmThumbs) As List(Of PictureBox)
+        Dim boxes As New List(Of PictureBox)
+        For Each c As Control In t.Controls
+            If c.Visible AndAlso c.Name.StartsWith("PanelPB") Then boxes.Add(c.Controls.OfType(Of PictureBox)().Single())
+        Next
+        Return boxes
+    End Function
+
+    Private Shared Function Thumb(ByVal t As frmThumbs, ByVal path As String) As PictureBox
+        Return Thumbs(t).Single(Function(p) CStr(p.Tag).EndsWith(IO.Path.GetFileName(path)))
+    End Function
+
+    ''' <summary>Puts a stand-in for the desktop's xdg-open on the PATH; it writes down what it was handed.</summary>
+    Private Shared Function FakeOpener() As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "badge-test-opener")
+        IO.Directory.CreateDirectory(folder)
+        Dim handed As String = IO.Path.Combine(folder, "handed.txt")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & handed & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(folder, "xdg-open")).WaitForExit()
+        If IO.File.Exists(handed) Then IO.File.Delete(handed)
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(folder) Then Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return handed
+    End Function
+
+    Private Shared Function Handed(ByVal record As String) As String
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not IO.File.Exists(record) AndAlso sw.ElapsedMilliseconds < 10000
+            Threading.Thread.Sleep(100)
+        End While
+        Return If(IO.File.Exists(record), IO.File.ReadAllText(record).Trim(), "")
+    End Function
+
+    Public Sub ImportImagesCopiesIntoTheImagesFolder()
+        Dim f As Form1a = StartProgram()
+        Dim picture As String = NewPicture()
+        PickFile(picture)
+        Answer(DialogResult.OK)
+        f.MIImport.PerformClick()
+        Same("Find Image Source|Import Image Files", String.Join("|", Answered), "dialogs")
+        Check(IO.File.Exists(IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(picture))), "copied into Images")
+    End Sub
+
+    Public Sub ViewImagesShowsThumbnailsResizesRefreshesAndDeletes()
+        Dim f As Form1a = StartProgram()
+        Dim picture As String = NewPicture()
+        IO.File.Copy(picture, IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(picture)))
+        Dim t As frmThumbs = OpenThumbs(f)
+        Dim count As Integer = IO.Directory.GetFiles(ImagesFolder).Count(Function(p) Not p.Contains("BadgerSystem"))
+        Same(count, Thumbs(t).Count, "a thumbnail for each picture but the program's own")
+        Same(IO.Path.GetFileName(picture), Thumb(t, picture).Parent.Controls.OfType(Of Label)().Single().Text, "file name under the thumbnail")
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsLarger)
+        Same(126, Thumb(t, picture).Parent.Width, "larger thumbs")
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
+        Same(66, Thumb(t, picture).Parent.Width, "smaller thumbs")
+        Answer(DialogResult.OK)
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
+        Same("Thumbs are small enough", String.Join("|", Answered), "refused below its limit")
+        Dim another As String = NewPicture()
+        IO.File.Copy(another, IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(another)))
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIRefresh)
+        Same(count + 1, Thumbs(t).Count, "refreshed")
+        RightClick(t.ContextMenuThumbs, Thumb(t, another), t.MIDelete)
+        Check(Not IO.File.Exists(IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(another))), "deleted")
+        Same(count, Thumbs(t).Count, "its thumbnail gone")
+    End Sub
+
+    Public Sub SelectImageMakesItTheProfilesPhoto()
+        Dim f As Form1a = StartProgram()
+        Dim picture As String = NewPicture()
+        Dim inImages As String = IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(picture))
+        IO.File.Copy(picture, inImages)
+        Dim t As frmThumbs = OpenThumbs(f)
+        RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MISelect)
+        Check(Not t.Visible, "the window closes")
+        Same(inImages, Scalar("SELECT ImageFileFront FROM tblEmployee WHERE ID = 1"), "saved with the profile")
+        Check(Math.Abs(f.FrontEmpPicBox.Image.Width / f.FrontEmpPicBox.Image.Height - 1.5) < 0.05, "the picture's 3:2 shape on the badge")
+        f = StartProgram(keepData:=True)
+        Check(Math.Abs(f.FrontEmpPicBox.Image.Width / f.FrontEmpPicBox.Image.Height - 1.5) < 0.05, "on the badge after a restart")
+    End Sub
+
+    Public Sub EditImageHandsThePictureToTheDesktopsProgram()
+        Dim record As String = FakeOpener()
+        Dim f As Form1a = StartProgram()
+        Dim picture As String = NewPicture()
+        PickFile(picture)
+        f.MIEditImage.PerformClick()
+        Same(picture, Handed(record), "Images > Edit Image")
+        IO.File.Delete(record)
+        Sql("UPDATE tblEmployee SET ImageFileFront = '" & picture & "'")
+        f = StartProgram(keepData:=True)
+        RightClick(f.ContextMenuEmpPicBox, f.FrontEmpPicBox, f.MIEditEmpImage)
+        Same(picture, Handed(record), "photo's Edit Image")
+        IO.File.Delete(record)
+        Dim t As frmThumbs = OpenThumbs(f)
+        RightClick(t.ContextMenuThumbs, Thumbs(t)(0), t.MIEditThumb)
+        Same(CStr(Thumbs(t)(0).Tag), Handed(record), "thumbnail's Edit Image")
+    End Sub
+
+    Public Sub ThumbsMenusImportAndClose()
+        Dim f As Form1a = StartProgram()
+        Dim picture As String = NewPicture()
+        Dim t As frmThumbs = OpenThumbs(f)
+        t.Activate()
+        Application.DoEvents()
+        PickFile(picture)
+        Answer(DialogResult.OK)
+        t.MIImport.PerformClick()
+        Check(IO.File.Exists(IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(picture))), "imported from the thumbs window")
+        For Each closing As Func(Of frmThumbs, MenuItem) In {Function(w As frmThumbs) w.MenuThumbsFileBadgeDesigner, Function(w As frmThumbs) w.MenuClose}
+            t = OpenThumbs(f)
+            t.Activate()
+            Application.DoEvents()
+            closing(t).PerformClick()
+            Check(Not t.Visible, "the thumbs window closes")
+        Next
+    End Sub
+End Class

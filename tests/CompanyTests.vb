@@ -74,10 +74,7 @@ Public Class CompanyTests
 
     Public Sub EditCompanyChangesTheLogo()
         Dim f As Form1a = StartProgram()
-        Dim logo As String = IO.Path.Combine(IO.Path.GetTempPath(), "badge-test-logo.jpg")
-        Using b As New Bitmap(80, 20)
-            b.Save(logo, Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim logo As String = NewPicture()
         f.TabControlMain.SelectedTab = f.TabPageCompany
         PickFile(logo)
         RightClick(f.ContextMenuPicBox, f.EditCompPicBox, f.MIChangePic)

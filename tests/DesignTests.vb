@@ -7,14 +7,6 @@ Public Class DesignTests
                    End Function)
     End Sub
 
-    Private Shared Function TempPicture(ByVal name As String) As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), name)
-        Using b As New Bitmap(50, 50)
-            b.Save(path, Imaging.ImageFormat.Jpeg)
-        End Using
-        Return path
-    End Function
-
     Public Sub BackgroundColourOfEachSideIsChosenSavedAndShown()
         Dim f As Form1a = StartProgram()
         Dim front As Color = Color.FromArgb(255, 10, 20, 30)
@@ -93,15 +85,15 @@ Public Class DesignTests
 
     Public Sub LogoAndPhotoImagesAreChangedAndSaved()
         Dim f As Form1a = StartProgram()
-        Dim logo As String = TempPicture("badge-test-front-logo.jpg")
+        Dim logo As String = NewPicture()
         PickFile(logo)
         RightClick(f.ContextMenuPicBox, f.FrontCompPicBox, f.MIChangePic)
         Same(logo, Scalar("SELECT FrontLogoFile FROM tblCompany"), "front logo saved")
-        Dim photo As String = TempPicture("badge-test-new-photo.jpg")
+        Dim photo As String = NewPicture()
         PickFile(photo)
         RightClick(f.ContextMenuEmpPicBox, f.FrontEmpPicBox, f.MenuItem4)
         Same(photo, Scalar("SELECT ImageFileFront FROM tblEmployee"), "photo saved")
-        Check(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "Images", "badge-test-new-photo.jpg")), "photo copied into Images")
+        Check(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "Images", IO.Path.GetFileName(photo))), "photo copied into Images")
     End Sub
 
     Public Sub PhotoWidthIsCappedAt300AndSaved()

@@ -111,6 +111,15 @@ Public Module Harness
         If Not Object.Equals(expected, actual) Then Throw New Exception(what & ": expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")
     End Sub
 
+    ''' <summary>A 60 by 40 picture in the temporary folder, with a name of its own.</summary>
+    Public Function NewPicture() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "img" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".jpg")
+        Using b As New Bitmap(60, 40)
+            b.Save(path, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return path
+    End Function
+
     ''' <summary>Runs one SQL statement on the data file, for setting up a test's data.</summary>
     Public Sub Sql(ByVal text As String)
         Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DataFile)

@@ -1,15 +1,6 @@
 Public Class ImageTests
     Private Shared ReadOnly ImagesFolder As String = IO.Path.Combine(Application.StartupPath, "Images")
 
-    ''' <summary>A picture in the temporary folder, with a name of its own.</summary>
-    Private Shared Function NewPicture() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "img" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".jpg")
-        Using b As New Bitmap(60, 40)
-            b.Save(path, Imaging.ImageFormat.Jpeg)
-        End Using
-        Return path
-    End Function
-
     Private Shared Function OpenThumbs(ByVal f As Form1a) As frmThumbs
         f.MIView.PerformClick()
         Application.DoEvents()

@@ -51,10 +51,7 @@ Public Class ProfileTests
 
     Public Sub AddNewProfileWithPictureAndDate()
         Dim f As Form1a = StartProgram()
-        Dim photo As String = IO.Path.Combine(IO.Path.GetTempPath(), "badge-test-photo.jpg")
-        Using b As New Bitmap(40, 60)
-            b.Save(photo, Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim photo As String = NewPicture()
         f.TabControlMain.SelectedTab = f.TabPageAddEmployee
         f.TxtAddEmpLastName.Text = "Young"
         f.TxtAddEmpFirstName.Text = "Ann"

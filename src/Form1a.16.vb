@@ -363,9 +363,9 @@ Partial Public Class Form1a
 
     End Sub
     ''' <summary>
-    ''' Returns the path up to and including the last backslash. For example, with "C:\Images\a.jpg"
-    ''' the search finds 3, then 10, then 0, so Left(s, 10) gives "C:\Images\". The search starts at
-    ''' position 2, so a string with no backslash after its first character returns only that first
+    ''' Returns the path up to and including the last directory separator. For example, with
+    ''' "/img/a.jpg" the search finds 5, then 0, so Left(s, 5) gives "/img/". The search starts at
+    ''' position 2, so a string with no separator after its first character returns only that first
     ''' character, and "" returns "".
     ''' </summary>
     Private Function getFolder(ByVal stFile As String) As String

@@ -86,10 +86,7 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        Public Property AcceptChangesDuringFill As Boolean
-            Get
-                Return Inner.AcceptChangesDuringFill
-            End Get
+        Public WriteOnly Property AcceptChangesDuringFill As Boolean
             Set(ByVal value As Boolean)
                 Inner.AcceptChangesDuringFill = value
             End Set

@@ -498,6 +498,7 @@ Partial Public Class Form1a
         PanelSummary.Visible = False
     End Sub
 
+    Dim lblOutlined As Label  'the badge label last outlined by LabelBorderOn
     ''' <summary>
     ''' Acts only when sender is exactly a Label. Panels passed from MouseEnter are ignored.
     ''' </summary>
@@ -507,15 +508,22 @@ Partial Public Class Form1a
             l = sender
             If l.BorderStyle = BorderStyle.None Then
                 l.BorderStyle = BorderStyle.FixedSingle
+                KeepInPlace(l)
+                lblOutlined = l
             End If
         End If
     End Sub
-    Private Sub lblFront_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblFront1.MouseEnter, lblFront1.Click, lblFront2.MouseEnter, lblFront3.MouseEnter, lblFront4.MouseEnter, lblFront5.MouseEnter, lblFront6.MouseEnter, lblFront7.MouseEnter
+    Private Sub lblFront_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblFront1.MouseEnter, lblFront1.Click, lblFront2.MouseEnter, lblFront3.MouseEnter, lblFront4.MouseEnter, lblFront5.MouseEnter, lblFront6.MouseEnter, lblFront7.MouseEnter,
+        lblFront1.MouseMove, lblFront2.MouseMove, lblFront3.MouseMove, lblFront4.MouseMove, lblFront5.MouseMove, lblFront6.MouseMove, lblFront7.MouseMove
         If SummaryShow = True Then
             If PanelSummary.Visible = False Then
                 PanelSummary.Visible = True
             End If
         End If
+        ' Under Mono a new border re-creates the label's window, which raises MouseEnter again, and
+        ' a MouseEnter can be lost with the old window, so moves over the label count as well: a
+        ' label already outlined is left as it is.
+        If sender.BorderStyle = BorderStyle.FixedSingle Then Return
         ' Clearing all borders first leaves at most one label outlined.
         BordersOff()
         LabelBorderOn(sender)
@@ -536,12 +544,15 @@ Partial Public Class Form1a
     ''' <summary>
     ''' Panel3 is wired here too. It is not a Label, so it only clears the borders.
     ''' </summary>
-    Private Sub lblBack_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblBack1.MouseEnter, lblBack1.Click, lblBack2.MouseEnter, lblBack3.MouseEnter, lblBack4.MouseEnter, lblBack5.MouseEnter, lblBack6.MouseEnter, lblBack7.MouseEnter, lblBack8.MouseEnter, Panel3.MouseEnter
+    Private Sub lblBack_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblBack1.MouseEnter, lblBack1.Click, lblBack2.MouseEnter, lblBack3.MouseEnter, lblBack4.MouseEnter, lblBack5.MouseEnter, lblBack6.MouseEnter, lblBack7.MouseEnter, lblBack8.MouseEnter, Panel3.MouseEnter,
+        lblBack1.MouseMove, lblBack2.MouseMove, lblBack3.MouseMove, lblBack4.MouseMove, lblBack5.MouseMove, lblBack6.MouseMove, lblBack7.MouseMove, lblBack8.MouseMove
         If SummaryShow = True Then
             If PanelSummary.Visible = False Then
                 PanelSummary.Visible = True
             End If
         End If
+        ' As on the front, an outlined label is left as it is; Panel3 goes on to clear the borders.
+        If TypeOf sender Is Label AndAlso sender.BorderStyle = BorderStyle.FixedSingle Then Return
         BordersOff()
         LabelBorderOn(sender)
     End Sub
@@ -562,7 +573,18 @@ Partial Public Class Form1a
         lblBack6.BorderStyle = BorderStyle.None
         lblBack7.BorderStyle = BorderStyle.None
         lblBack8.BorderStyle = BorderStyle.None
+        If lblOutlined IsNot Nothing Then KeepInPlace(lblOutlined) : lblOutlined = Nothing
 
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a change of border re-creates the label's window above its siblings, where it
+    ''' would hide the labels it overlaps: this puts it back in its designed place among them.
+    ''' </summary>
+    Private Sub KeepInPlace(ByVal l As Label)
+        Dim i As Integer = l.Parent.Controls.GetChildIndex(l)
+        l.BringToFront()
+        l.Parent.Controls.SetChildIndex(l, i)
     End Sub
     ''' <summary>
     ''' Entering the summary panel or any of its labels hides it when SummaryShow is set.

@@ -12,6 +12,9 @@ Partial Public Class Form1a
     ''' that the rest of the form reads, and shows the first profile.
     ''' </summary>
     Private Sub Form1a_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The design opens the window maximized, but Mono never maximizes a window with a fixed
+        ' border, so the window takes the screen's working area itself.
+        Me.Bounds = Screen.PrimaryScreen.WorkingArea
         ConnString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\CompanyFlag.mdb"
         connect = New OleDbConnection(ConnString)
 

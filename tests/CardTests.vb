@@ -4,7 +4,6 @@ Public Class CardTests
         StartProgram()
         Sql("UPDATE tblCompany SET IDBGColorFront = 'System.Windows.Forms.ColorDialog,  Color: Color [Red]', IDBGColorBack = 'System.Windows.Forms.ColorDialog,  Color: Color [Blue]'")
         Dim f As Form1a = StartProgram(keepData:=True)
-        f.Location = New Point(0, 0)
         viewItem(f).PerformClick()
         Application.DoEvents()
         For Each sheet As Form In Application.OpenForms

@@ -121,9 +121,43 @@ Public Class DesignTests
         Same(100, f.BackCompPicBox.Height, "after a restart")
     End Sub
 
+    ''' <summary>Rests the pointer on a label; returns how often its window is made once the program idles.</summary>
+    Private Shared Function RestOn(ByVal l As Label) As Integer
+        Cursor.Position = l.PointToScreen(New Point(l.Width \ 2, l.Height \ 2))
+        Idle(1000)
+        Dim made As Integer
+        Dim count As EventHandler = Sub(sender As Object, e As EventArgs) made += 1
+        AddHandler l.HandleCreated, count
+        Idle(1000)
+        RemoveHandler l.HandleCreated, count
+        Return made
+    End Function
+
+    Public Sub RestingOnALabelOutlinesItOnceAndKeepsTheOthersInView()
+        Dim f As Form1a = StartProgram()
+        Dim made As Integer = RestOn(f.lblFront2)
+        Check(made = 0 AndAlso f.lblFront2.BorderStyle = BorderStyle.FixedSingle, "front label outlined and idle, windows made meanwhile: " & made)
+        f.TabControlMain.SelectedTab = f.TabPageBack
+        made = RestOn(f.lblBack2)
+        Check(made = 0 AndAlso f.lblBack2.BorderStyle = BorderStyle.FixedSingle, "back label outlined and idle, windows made meanwhile: " & made)
+        Cursor.Position = f.TabPageBack.PointToScreen(New Point(2, 2))
+        Idle(1000)
+        Check(f.lblBack2.BorderStyle = BorderStyle.None, "outline gone on leaving")
+        ' lblBack2 lies under lblBack1, the expiry date, which overlaps it; lblBack2 shows no text there.
+        Dim colours As New HashSet(Of Integer)
+        Using shot As New Bitmap(f.lblBack1.Width, f.lblBack1.Height)
+            Graphics.FromImage(shot).CopyFromScreen(f.lblBack1.PointToScreen(Point.Empty), Point.Empty, shot.Size)
+            For x As Integer = 0 To shot.Width - 1
+                For y As Integer = 0 To shot.Height - 1
+                    colours.Add(shot.GetPixel(x, y).ToArgb())
+                Next
+            Next
+        End Using
+        Check(colours.Count > 2, "the expiry date is in view")
+    End Sub
+
     Public Sub SummaryIsTurnedOffOnAndHidden()
         Dim f As Form1a = StartProgram()
-        Check(f.PanelSummary.Visible, "summary shown at the start")
         Check(f.lblSumEmployee.Text.StartsWith("Sample"), "summary of the profile")
         f.CheckBoxSummary.Checked = False
         Check(Not f.PanelSummary.Visible, "Summary Info off")

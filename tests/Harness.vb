@@ -12,13 +12,20 @@ Public Module Harness
         If Not keepData AndAlso IO.File.Exists(DataFile) Then IO.File.Delete(DataFile)
         Answered.Clear()
         Answers.Clear()
-        ' The pointer is kept off the window, as a hover repaint from DoEvents can stall Mono's drawing.
-        Cursor.Position = New Point(0, 0)
         Dim f As New Form1a
         f.Show()
         Application.DoEvents()
         Return f
     End Function
+
+    ''' <summary>Lets the program handle its messages for the given time, as it does when idle.</summary>
+    Public Sub Idle(ByVal milliseconds As Integer)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While sw.ElapsedMilliseconds < milliseconds
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
 
     Public Sub CloseAll()
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
@@ -66,11 +73,7 @@ Public Module Harness
     Public Sub PickFile(ByVal path As String)
         AnswerWith(Function(box As Form)
                        ' Lets the dialog finish its thumbnails first: closing it during them stalls Mono.
-                       Dim shown As Stopwatch = Stopwatch.StartNew()
-                       While shown.ElapsedMilliseconds < 1500
-                           Application.DoEvents()
-                           Threading.Thread.Sleep(20)
-                       End While
+                       Idle(1500)
                        For Each c As Control In AllControls(box)
                            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then c.Text = path
                        Next

@@ -1,15 +1,6 @@
 Public Class PrintTests
     Private Shared ReadOnly PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ''' <summary>Starts the program in a window large enough to show the print panel.</summary>
-    Private Shared Function StartLarge(Optional ByVal keepData As Boolean = False) As Form1a
-        Dim f As Form1a = StartProgram(keepData)
-        f.Location = New Point(0, 0)
-        f.ClientSize = New Size(900, 640)
-        Application.DoEvents()
-        Return f
-    End Function
-
     ''' <summary>Waits for the printer stand-in to write a PDF that was not in its folder before.</summary>
     Friend Shared Function NewPdf(ByVal before As HashSet(Of String)) As String
         Dim sw As Stopwatch = Stopwatch.StartNew()
@@ -30,7 +21,7 @@ Public Class PrintTests
     End Function
 
     Public Sub PreviewOfEachSideShowsTheBadgeAtItsScaleWithTrialVersion()
-        Dim f As Form1a = StartLarge()
+        Dim f As Form1a = StartProgram()
         f.btn.PerformClick()
         Check(f.PanelPrint.Visible AndAlso Not f.TabControlMain.Visible, "print mode")
         Same(f.Panel2.Width, f.PanelPrint.Width, "front at scale 1")
@@ -44,7 +35,7 @@ Public Class PrintTests
     End Sub
 
     Public Sub ResizingChangesThePreviewAndIsKept()
-        Dim f As Form1a = StartLarge()
+        Dim f As Form1a = StartProgram()
         f.btn.PerformClick()
         Dim width As Integer = f.PanelPrint.Width
         f.btnLarger.PerformClick()
@@ -55,13 +46,13 @@ Public Class PrintTests
         f.btnDefault.PerformClick()
         Same(337.5 / f.Panel2.Width, CDbl(Scalar("SELECT PrintX FROM tblCompany")), "Default Size is card size")
         f.btnSmaller.PerformClick()
-        f = StartLarge(keepData:=True)
+        f = StartProgram(keepData:=True)
         f.btn.PerformClick()
         Check(Math.Abs(337.5 * 0.9 - f.PanelPrint.Width) <= 1, "scale kept after a restart: " & f.PanelPrint.Width)
     End Sub
 
     Public Sub AbortReturnsToTheTabs()
-        Dim f As Form1a = StartLarge()
+        Dim f As Form1a = StartProgram()
         For Each abort As Action In {Sub() f.BtnPrintModeAbort.PerformClick(), Sub() f.MenuFileAbortPrint.PerformClick(),
                                      Sub() RightClick(f.ContextMenuPrint, f.PanelPrint, f.MIAbortPrint)}
             f.btn.PerformClick()
@@ -72,7 +63,7 @@ Public Class PrintTests
     End Sub
 
     Public Sub PrintingEachSideWritesAPdf()
-        Dim f As Form1a = StartLarge()
+        Dim f As Form1a = StartProgram()
         For Each print As MenuItem In {f.MenuFilePrintFront, f.MenuFilePrintBack}
             Dim before As HashSet(Of String) = PdfsNow()
             Answered.Clear()

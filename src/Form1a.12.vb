@@ -200,6 +200,7 @@ Partial Public Class Form1a
             Me.Refresh()
             SurroundObject(10, 5, 8, PanelPrint)
         End If
+        TrialLabel()
 
         ' DoEvents lets pending paint messages run, so the screen shows the hidden controls and
         ' the resized panel before BitBlt reads it.

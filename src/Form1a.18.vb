@@ -93,9 +93,17 @@ Partial Public Class Form1a
     End Sub
 
     ''' <summary>
-    ''' Keeps the "Trial Version" label shown and in front, centred on the print panel.
+    ''' Keeps the "Trial Version" label shown and in front, centred on the print panel, at the
+    ''' panel's print scale.
     ''' </summary>
     Private Sub TrialLabel()
+        ' PanelPrint.Scale shrinks the label's box with the panel at every layout, but not its
+        ' font: the font is scaled from its designed size and the box fitted to the text again.
+        Static fntTrial As Font = lblTrial.Font
+        Dim pSide As Panel = Panel3
+        If stPrintSide = "Front" Then pSide = Panel2
+        lblTrial.Font = New Font(fntTrial.FontFamily, fntTrial.Size * PanelPrint.Width / pSide.Width)
+        lblTrial.Size = lblTrial.PreferredSize
         lblTrial.Left = (PanelPrint.Width - lblTrial.Width) \ 2
         lblTrial.Top = (PanelPrint.Height - lblTrial.Height) \ 2
         lblTrial.Visible = True
@@ -275,11 +283,17 @@ Partial Public Class Form1a
         PreviewPrint("Back")
     End Sub
 
+    ''' <summary>
+    ''' From the tabs, the menu's print enters print mode first, so the side is printed as the
+    ''' print buttons print it there.
+    ''' </summary>
     Private Sub MenuFilePrintFront_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFilePrintFront.Click
+        If TabControlMain.Visible Then PreviewPrint("Front")
         btnPrintModePrintFront_Click(sender, e)
     End Sub
 
     Private Sub MenuFilePrintBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFilePrintBack.Click
+        If TabControlMain.Visible Then PreviewPrint("Back")
         btnPrintModePrintBack_Click(sender, e)
     End Sub
 

@@ -62,7 +62,7 @@ Public Class PrintTests
         Next
     End Sub
 
-    Public Sub PrintingEachSideWritesAPdf()
+    Public Sub PrintingEachSideFromTheTabsWritesAPdfOfTheBadgeOnWhite()
         Dim f As Form1a = StartProgram()
         For Each print As MenuItem In {f.MenuFilePrintFront, f.MenuFilePrintBack}
             Dim before As HashSet(Of String) = PdfsNow()
@@ -71,7 +71,28 @@ Public Class PrintTests
             print.PerformClick()
             Same("Print", String.Join("|", Answered), "print dialog")
             NewPdf(before)
-            Check(f.TabControlMain.Visible, "back to the tabs after printing")
+            ' The screen copy that was printed: where the tabs' check box stands, it holds only white.
+            Dim copy As Bitmap = CType(GetType(Form1a).GetField("Print_Image", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Bitmap)
+            Dim box As Rectangle = f.CheckBoxSummary.Bounds
+            For x As Integer = box.Left To box.Right - 1
+                For y As Integer = box.Top To box.Bottom - 1
+                    If copy.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then Throw New Exception(print.Text & ": the copy holds " & copy.GetPixel(x, y).ToString() & " at " & x & "," & y)
+                Next
+            Next
+            Check(f.TabControlMain.Visible AndAlso f.CheckBoxSummary.Visible AndAlso f.CheckBoxSummary.Checked, "back to the tabs with the summary on")
         Next
+    End Sub
+
+    Public Sub TrialVersionIsWholeAndCentredWhenPrintingBelowScaleOne()
+        Dim f As Form1a = StartProgram()
+        f.btn.PerformClick()
+        f.btnDefault.PerformClick()
+        f.btnSmaller.PerformClick()
+        Answer(DialogResult.Cancel)
+        f.btnPrintModePrintFront.PerformClick()
+        ' Printing leaves the mark as it was at the screen copy.
+        Dim mark As Rectangle = f.lblTrial.Bounds
+        Check(f.PanelPrint.ClientRectangle.Contains(mark) AndAlso mark.Width >= f.lblTrial.PreferredWidth AndAlso mark.Height >= f.lblTrial.PreferredHeight, "mark whole: " & mark.ToString())
+        Check(Math.Abs(mark.Left * 2 + mark.Width - f.PanelPrint.Width) <= 2 AndAlso Math.Abs(mark.Top * 2 + mark.Height - f.PanelPrint.Height) <= 2, "mark centred: " & mark.ToString())
     End Sub
 End Class

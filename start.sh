@@ -1,8 +1,9 @@
 #!/usr/bin/env bash
-# Builds and starts the badge designer: on $DISPLAY when set, else under Xvfb.
+# Installs what the program needs, builds and starts the badge designer: on $DISPLAY when set,
+# else under Xvfb.
 set -euo pipefail
 cd "$(dirname "$0")"
-bash stubs/printer.sh
+bash install.sh
 dotnet build src/WindowsApplication1.vbproj -nologo -v q
 cd src/bin/Debug/net48
 if [ -n "${DISPLAY:-}" ]; then

@@ -265,7 +265,7 @@ Partial Public Class Form1a
     End Sub
 
     Private Sub MIMainHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIMainHelp.Click
-        Process.Start("http://www.vendor.example/CompanyFlaghelpmain.htm")
+        Process.Start("xdg-open", "http://www.vendor.example/CompanyFlaghelpmain.htm")
     End Sub
 
     Private Sub MIImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIImport.Click
@@ -587,7 +587,7 @@ Partial Public Class Form1a
             Dim stTabControlMain As String
             stTabControlMain = TabControlMain.SelectedTab.Text
             If stTabControlMain = "Review Data" Or stTabControlMain = "Edit Company Info" Or
-                stTabControlMain = "Add Company" Or stTabControlMain = "Add Employee" Then
+                stTabControlMain = "Add New Company" Or stTabControlMain = "Add New Employee Profile" Then
                 PanelSummary.Visible = False
             Else
                 PanelSummary.Visible = True

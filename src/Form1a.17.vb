@@ -140,7 +140,7 @@ Partial Public Class Form1a
     End Sub
 
     Private Sub MIContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIContact.Click
-        Process.Start("mailto:support@cardsoft.example")
+        Process.Start("xdg-open", "mailto:support@cardsoft.example")
 
     End Sub
 
@@ -606,7 +606,7 @@ Partial Public Class Form1a
 
     Private Sub MIPurchase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIPurchase.Click
 
-        Process.Start("http://www.cardsoft.example/purchaseCompanyFlag.htm")
+        Process.Start("xdg-open", "http://www.cardsoft.example/purchaseCompanyFlag.htm")
 
     End Sub
 End Class

@@ -165,5 +165,11 @@ Public Class DesignTests
         Check(f.PanelSummary.Visible, "Summary Info on")
         f.MIHideSummary.PerformClick()
         Check(Not f.PanelSummary.Visible, "hidden from its menu")
+        For Each addTab As TabPage In {f.TabPageAddCompany, f.TabPageAddEmployee}
+            f.TabControlMain.SelectedTab = f.TabPageBack
+            Check(f.PanelSummary.Visible, "shown on the back")
+            f.TabControlMain.SelectedTab = addTab
+            Check(Not f.PanelSummary.Visible, "hidden on " & addTab.Text)
+        Next
     End Sub
 End Class

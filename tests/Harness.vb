@@ -123,6 +123,26 @@ Public Module Harness
         Return path
     End Function
 
+    ''' <summary>Puts a stand-in for the desktop's xdg-open on the PATH; it writes down what it was handed.</summary>
+    Public Function FakeOpener() As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "badge-test-opener")
+        IO.Directory.CreateDirectory(folder)
+        Dim handed As String = IO.Path.Combine(folder, "handed.txt")
+        IO.File.WriteAllText(IO.Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & handed & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(folder, "xdg-open")).WaitForExit()
+        If IO.File.Exists(handed) Then IO.File.Delete(handed)
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(folder) Then Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return handed
+    End Function
+
+    Public Function Handed(ByVal record As String) As String
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not IO.File.Exists(record) AndAlso sw.ElapsedMilliseconds < 10000
+            Threading.Thread.Sleep(100)
+        End While
+        Return If(IO.File.Exists(record), IO.File.ReadAllText(record).Trim(), "")
+    End Function
+
     ''' <summary>Runs one SQL statement on the data file, for setting up a test's data.</summary>
     Public Sub Sql(ByVal text As String)
         Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & DataFile)

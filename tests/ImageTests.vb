@@ -19,26 +19,6 @@ Public Class ImageTests
         Return Thumbs(t).Single(Function(p) CStr(p.Tag).EndsWith(IO.Path.GetFileName(path)))
     End Function
 
-    ''' <summary>Puts a stand-in for the desktop's xdg-open on the PATH; it writes down what it was handed.</summary>
-    Private Shared Function FakeOpener() As String
-        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "badge-test-opener")
-        IO.Directory.CreateDirectory(folder)
-        Dim handed As String = IO.Path.Combine(folder, "handed.txt")
-        IO.File.WriteAllText(IO.Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & handed & "'" & vbLf)
-        Process.Start("chmod", "+x " & IO.Path.Combine(folder, "xdg-open")).WaitForExit()
-        If IO.File.Exists(handed) Then IO.File.Delete(handed)
-        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(folder) Then Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
-        Return handed
-    End Function
-
-    Private Shared Function Handed(ByVal record As String) As String
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Not IO.File.Exists(record) AndAlso sw.ElapsedMilliseconds < 10000
-            Threading.Thread.Sleep(100)
-        End While
-        Return If(IO.File.Exists(record), IO.File.ReadAllText(record).Trim(), "")
-    End Function
-
     Public Sub ImportImagesCopiesIntoTheImagesFolder()
         Dim f As Form1a = StartProgram()
         Dim picture As String = NewPicture()

@@ -10,6 +10,20 @@ Public Class StartTests
         Check(f.Menu IsNot Nothing AndAlso f.Menu.MenuItems.Count > 0, "the main menu is there")
     End Sub
 
+    Public Sub HelpPurchaseAndContactHandTheirAddressToTheDesktopsOpener()
+        Dim f As Form1a = StartProgram()
+        Dim addresses As New Dictionary(Of MenuItem, String) From {
+            {f.MIMainHelp, "http://www.vendor.example/CompanyFlaghelpmain.htm"},
+            {f.MIPurchase, "http://www.cardsoft.example/purchaseCompanyFlag.htm"},
+            {f.MIContact, "mailto:support@cardsoft.example"}}
+        For Each item As MenuItem In addresses.Keys
+            Dim record As String = FakeOpener()
+            item.PerformClick()
+            Same(addresses(item), Handed(record), item.Text)
+        Next
+        Check(f.Visible, "the program goes on running")
+    End Sub
+
     Public Sub EachExitEndsTheProgram()
         For Each exitControl As String In {"BtnExit", "MenuExit", "MenuFileExit", "MIExit"}
             Dim psi As New ProcessStartInfo("mono", """" & GetType(StartTests).Assembly.Location & """ exit " & exitControl)

@@ -7,7 +7,11 @@ if ! dpkg -s $pkgs >/dev/null 2>&1; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends $pkgs >/dev/null
 fi
-pgrep -x cupsd >/dev/null || cupsd
-for i in $(seq 40); do lpstat -r >/dev/null 2>&1 && break; sleep 0.25; done
+# lpstat -r exits 0 either way, so wait for its answer; start cupsd again if it is gone meanwhile.
+for i in $(seq 60); do
+  [ "$(lpstat -r 2>/dev/null)" = "scheduler is running" ] && break
+  pgrep -x cupsd >/dev/null || cupsd
+  sleep 0.5
+done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 lpadmin -d PDF

@@ -156,8 +156,6 @@ Partial Public Class Form1a
         Dim g As Graphics
         Dim nWidth As Integer
         Dim nHeight As Integer
-        Dim hdcSrc As IntPtr
-        Dim hdcDest As IntPtr
         Dim destImage As Bitmap
 
         Dim iMainFormWidth As Integer = 730
@@ -167,7 +165,6 @@ Partial Public Class Form1a
         txtFind.Visible = False
         lblfind.Visible = False
 
-        Const SRCCOPY As Integer = &HCC0020
         Dim iHeight As Integer
         Dim iWidth As Integer
         Dim iSourceY As Integer
@@ -203,7 +200,7 @@ Partial Public Class Form1a
         TrialLabel()
 
         ' DoEvents lets pending paint messages run, so the screen shows the hidden controls and
-        ' the resized panel before BitBlt reads it.
+        ' the resized panel before the screen copy reads it.
         Application.DoEvents()
         ' The capture size is the client area, so the title bar and borders are excluded.
         nWidth = Me.ClientRectangle.Width
@@ -216,14 +213,8 @@ Partial Public Class Form1a
         ' Create a graphics from the bitmap
         g2 = Graphics.FromImage(destImage)
 
-        ' First get the graphic handle to the screen
-        hdcSrc = g.GetHdc()
-
-        ' and then handle to the bitmap
-        hdcDest = g2.GetHdc()
-
         ' Now copy the area where the panel is from the screen 
-        ' to the target bitmap - the BitBlt "Bit Block Transfer"
+        ' to the target bitmap
         iSourceX = 0
         iWidth = Me.ClientRectangle.Width
         iHeight = Me.ClientRectangle.Height
@@ -233,13 +224,10 @@ Partial Public Class Form1a
 
         ' This copies the whole client area from the screen at 0,0, not just PanelPrint. Anything
         ' still visible, or any window lying over the form, ends up in the printed image.
-        Graphics.FromImage(destImage).CopyFromScreen(Me.PointToScreen(New Point(0, 0)), New Point(iSourceX, iSourceY), New Size(iWidth, iHeight))
+        g2.CopyFromScreen(Me.PointToScreen(New Point(0, 0)), New Point(iSourceX, iSourceY), New Size(iWidth, iHeight))
 
-        ' Clone the image and release the bitmap context from
-        ' the bitmap and the screen
+        ' Clone the image
         Print_Image = destImage.Clone()
-        g.ReleaseHdc(hdcSrc)
-        g2.ReleaseHdc(hdcDest)
 
         g.Dispose()
         g2.Dispose()

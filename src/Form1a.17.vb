@@ -150,7 +150,6 @@ Partial Public Class Form1a
     ''' </summary>
     Private Function BusCardGraphics(ByVal AnyControl As Control) As Image
         Dim g As Graphics
-        Dim dc, cdc As IntPtr
         Dim bm As Bitmap
         Dim iHeight, iWidth As Integer
         Dim gBitmap As Graphics
@@ -173,20 +172,12 @@ Partial Public Class Form1a
         bm = New Bitmap(iWidth, iHeight, g)
 
         gBitmap = Graphics.FromImage(bm)
-        cdc = g.GetHdc
-        dc = gBitmap.GetHdc
         Left1 = Panel3.Left
         Top1 = Panel3.Top
 
-        ' &HCC0020 is the GDI SRCCOPY raster operation, a straight pixel copy.
-        Graphics.FromImage(bm).CopyFromScreen(AnyControl.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(iWidth, iHeight))
-        ' Cloned before the device contexts are released and the bitmap is disposed, so the
-        ' returned image outlives them.
+        gBitmap.CopyFromScreen(AnyControl.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(iWidth, iHeight))
+        ' Cloned before the bitmap is disposed, so the returned image outlives it.
         IReturn = bm.Clone
-        ' Each device context is released before its Graphics is disposed, because a Graphics
-        ' cannot be used normally while its HDC is held.
-        g.ReleaseHdc(cdc)
-        gBitmap.ReleaseHdc(dc)
         g.Dispose()
         gBitmap.Dispose()
         bm.Dispose()

@@ -200,20 +200,6 @@ Partial Public Class Form1a
     Private mohandler As MouseWheelEventHandler
 
     ''' <summary>
-    ''' Copies a rectangle of pixels from the source device context to the destination one. dwRop
-    ''' selects the raster operation, for example SRCCOPY for a plain copy. Coordinates and sizes
-    ''' are in each context's device units, which are pixels for screen and bitmap contexts. A False
-    ''' result means the copy failed. Because SetLastError is True, calling
-    ''' Marshal.GetLastWin32Error right after the call returns the Windows error code. An HDC taken
-    ''' with Graphics.GetHdc must be given back with ReleaseHdc before that Graphics object is drawn
-    ''' on again; until then GDI+ calls on it throw.
-    ''' </summary>
-    <DllImport("GDI32.DLL", EntryPoint:="BitBlt", SetLastError:=True, _
-    CharSet:=CharSet.Auto, ExactSpelling:=False)> _
-    Public Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
-    End Function
-
-    ''' <summary>
     ''' Calls the shell32 export OpenAs_RunDLL under the name OpenWithDialog, which shows the
     ''' Windows Open With chooser for strFileName. A Declare with no Ansi, Unicode or Auto keyword
     ''' marshals strings as ANSI, so the file name is converted to the system code page before the

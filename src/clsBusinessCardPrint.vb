@@ -8,19 +8,6 @@ Imports System.Drawing.Image
 ''' </summary>
 Public Class clsBusinessCardPrint
 
-        Private Declare Auto Function BitBlt Lib "GDI32.DLL" Alias _
-           "BitBlt"  ( _
-              ByVal hdcDest As IntPtr, _
-              ByVal nXDest As Integer, _
-              ByVal nYDest As Integer, _
-              ByVal nWidth As Integer, _
-              ByVal nHeight As Integer, _
-              ByVal hdcSrc As IntPtr, _
-              ByVal nXSrc As Integer, _
-              ByVal nYSrc As Integer, _
-              ByVal dwRop As Integer _
-           ) As Boolean
-
     Private PanelToPrint As New Panel()
     Private Print_Image As Image
     Private ImageFitToPage As Boolean
@@ -75,7 +62,7 @@ Public Class clsBusinessCardPrint
 
     Sub Print()
 
-        ' The panel is repainted and pending messages are processed first, because BitBlt copies
+        ' The panel is repainted and pending messages are processed first, because the screen copy takes
         ' the pixels currently on screen.
         Application.DoEvents()
         PanelToPrint.Refresh()
@@ -85,21 +72,14 @@ Public Class clsBusinessCardPrint
         'Draw a panel image on your form's graphics
         Dim PanelImage As New Bitmap(PanelToPrint.Width, PanelToPrint.Height, _Graphic)
         Dim gr1 As Graphics = Graphics.FromImage(PanelImage)
-        Dim DestHandle As IntPtr
-        Dim SrcHandle As IntPtr
-        SrcHandle = _Graphic.GetHdc
-        DestHandle = gr1.GetHdc
         Dim Width As Integer = PanelToPrint.ClientRectangle.Width
         Dim Height As Integer = PanelToPrint.ClientRectangle.Height
 
-        Graphics.FromImage(PanelImage).CopyFromScreen(PanelToPrint.PointToScreen(New Point(-2, -2)), New Point(0, 0), New Size(Width + 8, Height + 8))
+        gr1.CopyFromScreen(PanelToPrint.PointToScreen(New Point(-2, -2)), New Point(0, 0), New Size(Width + 8, Height + 8))
 
         ' The clone outlives PanelImage and is disposed only after PrintDoc.Print returns, so
         ' PrintPage has to run within this call.
         Print_Image = PanelImage.Clone
-        ' Device contexts are released before their Graphics objects are disposed.
-        _Graphic.ReleaseHdc(SrcHandle)
-        gr1.ReleaseHdc(DestHandle)
         _Graphic.Dispose()
         gr1.Dispose()
         PanelImage.Dispose()

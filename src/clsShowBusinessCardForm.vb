@@ -5,19 +5,6 @@ Imports System.Drawing.Printing
 ''' </summary>
 Public Class clsShowBusinessCardForm
 
-    Private Declare Auto Function BitBlt Lib "GDI32.DLL" Alias _
-       "BitBlt" ( _
-          ByVal hdcDest As IntPtr, _
-          ByVal nXDest As Integer, _
-          ByVal nYDest As Integer, _
-          ByVal nWidth As Integer, _
-          ByVal nHeight As Integer, _
-          ByVal hdcSrc As IntPtr, _
-          ByVal nXSrc As Integer, _
-          ByVal nYSrc As Integer, _
-          ByVal dwRop As Integer _
-       ) As Boolean
-
     Private frmBusCard As New Form
     Private PanelToShow As New Panel()
     Private Print_Image As Image
@@ -167,17 +154,10 @@ Public Class clsShowBusinessCardForm
         Dim _Graphic As Graphics = AnyControl.CreateGraphics
         Dim PanelImage As New Bitmap(Width, Height, _Graphic)
         Dim gr1 As Graphics = Graphics.FromImage(PanelImage)
-        Dim DestHandle As IntPtr
-        Dim SrcHandle As IntPtr
-        SrcHandle = _Graphic.GetHdc
-        DestHandle = gr1.GetHdc
 
-        ' &HCC0020 is the GDI SRCCOPY code, so the source pixels are copied unchanged.
-        Graphics.FromImage(PanelImage).CopyFromScreen(AnyControl.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(Width, Height))
+        gr1.CopyFromScreen(AnyControl.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(Width, Height))
 
         BCImage = PanelImage.Clone
-        _Graphic.ReleaseHdc(SrcHandle)
-        gr1.ReleaseHdc(DestHandle)
         _Graphic.Dispose()
         gr1.Dispose()
         PanelImage.Dispose()
@@ -222,18 +202,14 @@ Public Class clsShowBusinessCardForm
         Dim gr1 As Graphics
         Dim PanelImage As Bitmap
         Dim _Graphic As Graphics
-        Dim DestHandle As IntPtr
-        Dim SrcHandle As IntPtr
         Dim Width As Integer = PanelToShow.ClientRectangle.Width
         Dim Height As Integer = PanelToShow.ClientRectangle.Height
         'Draw a panel image on your form's graphics
         _Graphic = PanelToShow.CreateGraphics
         PanelImage = New Bitmap(Width, Height, _Graphic)
         gr1 = Graphics.FromImage(PanelImage)
-        SrcHandle = _Graphic.GetHdc
-        DestHandle = gr1.GetHdc
 
-        Graphics.FromImage(PanelImage).CopyFromScreen(PanelToShow.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(Width, Height))
+        gr1.CopyFromScreen(PanelToShow.PointToScreen(New Point(0, 0)), New Point(0, 0), New Size(Width, Height))
 
         ' When Form1a is active, the fresh capture is printed. Otherwise the Thumber.jpg written
         ' by GetGraphics is used, so CreateForm has to run before this.
@@ -245,8 +221,6 @@ Public Class clsShowBusinessCardForm
             Print_Image = Image.FromFile(Application.StartupPath & "/Thumber.jpg", True)
         End If
 
-        _Graphic.ReleaseHdc(SrcHandle)
-        gr1.ReleaseHdc(DestHandle)
         _Graphic.Dispose()
         gr1.Dispose()
         PanelImage.Dispose()

@@ -167,8 +167,9 @@ Partial Public Class Form1a
                     thelabel5.Text = ""
                 End Try
             Else
-                ' Company fields have no such fallback, so a failure here stops the whole method.
-                thelabel5.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item(DataField)
+                ' Company fields have no such fallback, so a missing column here stops the whole
+                ' method, while a null value gives an empty line.
+                thelabel5.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item(DataField).ToString
             End If
 
             ' There are eight passes, one per back label numbered 1 to 8.

@@ -94,14 +94,17 @@ Partial Public Class Form1a
         If Len(txtCompanyWebsite.Text) > 0 Then website = txtCompanyWebsite.Text Else website = "Unknown"
         If Len(txtCompanyPhoneNumber.Text) > 0 Then phonenum = txtCompanyPhoneNumber.Text Else phonenum = "Unknown"
         If Len(txtCompanyEMail.Text) > 0 Then email = txtCompanyEMail.Text Else email = "Unknown"
-        ' If either height fails to parse, both heights are reset to 50, including one that was
-        ' valid. CInt on text rounds to the nearest even number, so "12.5" gives 12.
+        ' A height that fails to parse is reset to 50; the other keeps its value. CInt on text
+        ' rounds to the nearest even number, so "12.5" gives 12.
         Try
             iFrontLogoHeight = CInt(txtCompanyFrontLogoHeight.Text)
-            iBackLogoHeight = CInt(txtBackCompLogoHeight.Text)
         Catch
             txtCompanyFrontLogoHeight.Text = 50
             iFrontLogoHeight = CInt(txtCompanyFrontLogoHeight.Text)
+        End Try
+        Try
+            iBackLogoHeight = CInt(txtBackCompLogoHeight.Text)
+        Catch
             txtBackCompLogoHeight.Text = 50
             iBackLogoHeight = CInt(txtBackCompLogoHeight.Text)
         End Try

@@ -497,7 +497,7 @@ Partial Public Class Form1a
         ClearNewEmployeeTab()
         FillDataSet()
         Me.iGlobPos = 1
-        PopulateTextBoxes(Me.iGlobPos)
+        PopulateTextBoxes(Me.iGlobPos - 1)
         TabControlMain.SelectedTab = TabPageFront
         ' Puts the new employee's last name, or "unknown", in the search box.
         Me.txtFind.Text = Ln

@@ -149,7 +149,7 @@ Partial Public Class Form1a
         '5. Saving work - the connect. Control flow for error checking or exception checking or modality?
 
         Try
-            adaptor.Update(DSGlobal, "tblEmployee") '1. .Update can effect more than one table but we want to affect tblPicks only
+            daGlobal.Update(DSGlobal, "tblEmployee") '1. .Update can effect more than one table but we want to affect tblPicks only
             ' Marks the rows as unchanged so that a later Update on this table does not send them
             ' again.
             DSGlobal.Tables(0).AcceptChanges() 'refreshes and puts the accurate data in place of a new (changed) table
@@ -166,7 +166,7 @@ Partial Public Class Form1a
         ClearNewEmployeeTab()
         FillDataSet()
         iGlobPos = 1
-        PopulateTextBoxes(iGlobPos)
+        PopulateTextBoxes(iGlobPos - 1)
     End Sub
 
     ''' <summary>

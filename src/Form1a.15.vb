@@ -181,14 +181,15 @@ Partial Public Class Form1a
 
             dtNewCompLabel.Rows.Add(rowNewComp)
             ' Update writes the added row, then AcceptChanges marks it unchanged so a later Update
-            ' does not send it again. If the save fails, no message is shown and the loop goes on
+            ' does not send it again. If the save fails, the error is shown and the loop goes on
             ' to the next table.
             Try
                 AdaptorFrontArray(i).AcceptChangesDuringFill = True
                 AdaptorFrontArray(i).Update(DSRecord.Tables(0))
                 DSRecord.Tables(0).AcceptChanges()
                 txtAddCompImage.Text = "Front" & CStr(i + 1) & "Label Data Successfully Saved"
-            Catch
+            Catch Expt As Exception
+                HandleExceptions(Expt)
             End Try
         Next 'i
 
@@ -331,7 +332,8 @@ Partial Public Class Form1a
                 DSRecord.Tables(0).AcceptChanges()
                 txtAddCompImage.Text() = "Back" & CStr(i + 1) & " Label Data Successfully Saved"
                 txtAddCompImage.Refresh()
-            Catch
+            Catch Expt As Exception
+                HandleExceptions(Expt)
             End Try
         Next  'i
 
@@ -447,12 +449,15 @@ Partial Public Class Form1a
         Dim DSEmpList As New DataSet
         Dim TableStyle As Object = New DataGridTableStyle
 
-        ' connect must be closed on entry, or Open throws. If Fill throws, Close and the cursor
-        ' reset are skipped.
+        ' connect must be closed on entry, or Open throws. If Fill throws, the connection is still
+        ' closed, but the cursor reset is skipped.
         connect.Open()
         adaptor = New OleDbDataAdapter(command, connect)
-        adaptor.Fill(DSEmpList)
-        connect.Close()
+        Try
+            adaptor.Fill(DSEmpList)
+        Finally
+            connect.Close()
+        End Try
         TableStyle.MappingName = "LastName" 'sets sort sequence of DataGrid
         myGrid.DataSource = DSEmpList.Tables(0)
         myGrid.Refresh()
@@ -509,9 +514,11 @@ Partial Public Class Form1a
 
         connect.Open()
         adaptor = New OleDbDataAdapter(command, connect)
-        adaptor.Fill(DSGlobal, "tblEmployee")
-
-        connect.Close()
+        Try
+            adaptor.Fill(DSGlobal, "tblEmployee")
+        Finally
+            connect.Close()
+        End Try
         FillMyGrid(stWHERE, stORDER)
 
         ' Clearing txtFind raises TextChanged, which runs this method again with an empty search.
@@ -599,8 +606,8 @@ Partial Public Class Form1a
               " You will have to add at least one new record before this record can be deleted.", 16, "Delete Aborted")
             DSTempDelete.Dispose()
         End If
-        ' iRecCount is the count from before the deletion.
-        If iGlobPos = iRecCount Then
+        ' The profiles are counted after the deletion and reload.
+        If iGlobPos = DSGlobal.Tables(0).Rows.Count Then
             btnFrontNext.Enabled = False
         Else
             btnFrontNext.Enabled = True
@@ -664,13 +671,13 @@ Partial Public Class Form1a
             For iTableCount = 0 To iRecCount - 1
                 If DSBackArray(iArrayCount).Tables(0).Rows(iTableCount).Item("CoID") = iCompID Then
                     iDeleteCoID = iTableCount
+                    DSBackArray(iArrayCount).Tables(0).Rows(iDeleteCoID).Delete()
                 Else
                     DSBackArray(iArrayCount).Tables(0).Rows(iTableCount).Item("CoID") = iNewCount
                     DSBackArray(iArrayCount).Tables(0).Rows(iTableCount).Item("CompPos") = iNewCount
                     iNewCount = iNewCount + 1
                 End If
             Next
-            DSBackArray(iArrayCount).Tables(0).Rows(iDeleteCoID).Delete()
             AdaptorBackArray(iArrayCount).UpdateCommand = cmdBuilderBackArray(iArrayCount).GetUpdateCommand()
             AdaptorBackArray(iArrayCount).Update(DSBackArray(iArrayCount).Tables(0))
             If iArrayCount < 7 Then

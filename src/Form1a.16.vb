@@ -86,6 +86,8 @@ Partial Public Class Form1a
 
             End If
         Next
+        pen1.Dispose()
+        Grap.Dispose()
     End Sub
 
     '********************************************************************
@@ -315,12 +317,13 @@ Partial Public Class Form1a
                     If 1 = 1 Then
                         Try
                             lbliComp.Text = "Copying " & stNewFileProposed & vbCrLf & " to " & stImagePath
-                            ' A file that fails to copy is skipped without notice, and the rest
+                            ' A file that fails to copy is reported and skipped, and the rest
                             ' continue.
                             FileCopy(stNewFileProposed, stImagePath)
                             ' Lets the label repaint between copies.
                             System.Windows.Forms.Application.DoEvents()
-                        Catch
+                        Catch ex As Exception
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, "Import Image Files")
 
                         End Try
                     End If
@@ -475,8 +478,11 @@ Partial Public Class Form1a
         DSGlobal.Clear()
         connect.Open()
         adaptor = New OleDbDataAdapter(command, connect)
-        adaptor.Fill(DSGlobal, "tblEmployee")
-        connect.Close()
+        Try
+            adaptor.Fill(DSGlobal, "tblEmployee")
+        Finally
+            connect.Close()
+        End Try
         txtFind.Text = ""
         FillMyGrid(stLast, stOrderBy)
         ' iGlobPos is 1-based, and PopulateTextBoxes takes a 0-based index, hence the "- 1"

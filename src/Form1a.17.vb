@@ -16,7 +16,7 @@ Partial Public Class Form1a
         strImageSource = DSGlobal.Tables(0).Rows(iGlob - 1).Item("ImageFileFront")
         ' Set the position before populating so later handlers read the row that is on screen.
         iGlobPos = iGlob
-        PopulateTextBoxes(iGlob)
+        PopulateTextBoxes(iGlob - 1)
     End Sub
 
     ''' <summary>
@@ -185,6 +185,7 @@ Partial Public Class Form1a
         TabControlMain.SelectedTab = TabSelectNow
         ' 346x196 matches the card size used by ViewBusinessCards and PrintBusinessCards.
         Ikeep = IReturn.GetThumbnailImage(346, 196, AddressOf ThumbNailAbort, Nothing)
+        IReturn.Dispose()
         Application.DoEvents()
         Return Ikeep
 
@@ -307,14 +308,18 @@ Partial Public Class Form1a
         ' OLE DB parameters bind by position to each ?, so the parameter name has no effect.
         strDeleteEmployees = "DELETE * FROM tblEmployee WHERE CompanyID = ?"
         connect.Open()
-        cmdDeleteEmployees = New OleDbCommand(strDeleteEmployees, connect)
-        cmdDeleteEmployees.Parameters.AddWithValue("CompanyID", iCompanyID)
-        cmdDeleteEmployees.ExecuteNonQuery()
-        DSGlobal.Clear()
-        command = "SELECT * FROM tblEmployee"
-        adaptor.Fill(DSGlobal, "tblEmployee")
-        ' Fill leaves an already open connection open, so it is closed explicitly here.
-        connect.Close()
+        Try
+            cmdDeleteEmployees = New OleDbCommand(strDeleteEmployees, connect)
+            cmdDeleteEmployees.Parameters.AddWithValue("CompanyID", iCompanyID)
+            cmdDeleteEmployees.ExecuteNonQuery()
+            DSGlobal.Clear()
+            command = "SELECT * FROM tblEmployee"
+            adaptor.Fill(DSGlobal, "tblEmployee")
+        Finally
+            ' Fill leaves an already open connection open, so it is closed explicitly here, also
+            ' when the delete or the reload fails.
+            connect.Close()
+        End Try
         ' The reloaded set starts over at the first employee.
         iGlobPos = 1
     End Sub
@@ -358,8 +363,9 @@ Partial Public Class Form1a
         ' name from DSCompany before DeleteCompany refills it without that row. UpdateDisplay runs
         ' last, on the reloaded data.
         If iRows > 1 Then
-            ' Each step has its own Try with an empty Catch, so a failing step is skipped silently
-            ' and the later steps still run.
+            ' Each step has its own Try. A failing employee or company delete is shown and stops
+            ' the steps after it; the other steps are skipped silently and the later steps still
+            ' run.
             Try
                 UpdateMenuItems(iCoId)
             Catch
@@ -368,14 +374,18 @@ Partial Public Class Form1a
 
             Try
                 DeleteEmployees(iCoId)
-            Catch
-
+            Catch Expt As Exception
+                HandleExceptions(Expt)
+                Me.Cursor = Cursors.Arrow
+                Exit Sub
             End Try
 
             Try
                 DeleteCompany(iCoId)
-            Catch
-
+            Catch Expt As Exception
+                HandleExceptions(Expt)
+                Me.Cursor = Cursors.Arrow
+                Exit Sub
             End Try
 
             Try

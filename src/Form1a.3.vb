@@ -359,7 +359,7 @@ Partial Public Class Form1a
         'browseDialog
         '
         Me.browseDialog.DefaultExt = "jpg"
-        Me.browseDialog.Filter = """Jpeg Files|*.jpg|Gif Files|*.gif|Icon Files|*.ico|Windows Bitmap Files|*.bmp""."
+        Me.browseDialog.Filter = "Jpeg Files|*.jpg|Gif Files|*.gif|Icon Files|*.ico|Windows Bitmap Files|*.bmp"
         Me.browseDialog.RestoreDirectory = True
         Me.browseDialog.Title = "Choose Image File to Display on ID Card"
         '

@@ -236,24 +236,24 @@ Partial Public Class Form1a
     End Sub
 
     ''' <summary>
-    ''' iCompanyRow is 1-based. Only FrontEmpPicWidth has a fallback; a missing value in any other
-    ''' field raises.
+    ''' iCompanyRow is 1-based. An empty text field shows as "", and FrontEmpPicWidth has a
+    ''' fallback; a missing value in any other field raises.
     ''' </summary>
     Private Sub PopulateCompanyTextBoxes(ByVal iCompanyRow As Integer)
         Dim iFrontLogoHeight, iFrontEmpPicWidth As Integer
         Dim strCompanyName, strAddressStreet, strAddressCity, strAddressState As String
         Dim strAddressZip, strAddressFloor, strWebsite, strPhoneNumber, strEMail As String
         Dim strAddressPOBox, strCompanyDivision As String
-        strCompanyName = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("CompanyName")
-        strAddressStreet = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressStreet")
-        strAddressPOBox = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressPOBox")
-        strAddressCity = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressCity")
-        strAddressState = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressState")
-        strAddressZip = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressZip")
-        strAddressFloor = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressFloor")
-        strWebsite = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("Website")
-        strPhoneNumber = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("PhoneNumber")
-        strEMail = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("EMail")
+        strCompanyName = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("CompanyName").ToString
+        strAddressStreet = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressStreet").ToString
+        strAddressPOBox = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressPOBox").ToString
+        strAddressCity = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressCity").ToString
+        strAddressState = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressState").ToString
+        strAddressZip = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressZip").ToString
+        strAddressFloor = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("AddressFloor").ToString
+        strWebsite = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("Website").ToString
+        strPhoneNumber = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("PhoneNumber").ToString
+        strEMail = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("EMail").ToString
         iFrontLogoHeight = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("FrontLogoHeight")
         Try
             iFrontEmpPicWidth = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("FrontEmpPicWidth")
@@ -261,7 +261,7 @@ Partial Public Class Form1a
             ' Used when the width cannot be read as an Integer.
             iFrontEmpPicWidth = 200
         End Try
-        strCompanyDivision = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("Division")
+        strCompanyDivision = DSCompany.Tables(0).Rows(iCompanyRow - 1).Item("Division").ToString
         SummarizeCompanyProfile(strCompanyName, strAddressStreet, strAddressPOBox, strAddressCity, strEMail, strCompanyDivision, strAddressState, strAddressZip, strAddressFloor, strWebsite, strPhoneNumber)
         txtCompanyName.Text = strCompanyName
         txtCompanyStreet.Text = strAddressStreet

@@ -116,14 +116,15 @@ Partial Public Class Form1a
                     intFont.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressCity") & ", " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressState")
                 ElseIf dft = "DSGlobal" Then
                     ' A missing member column or a null value gives an empty line. Company fields
-                    ' have no such fallback, so a missing column there raises an error.
+                    ' have no such fallback, so a missing column there raises an error, while a null
+                    ' value gives an empty line.
                     Try
                         intFont.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1).Item(dff)
                     Catch
                         intFont.Text = ""
                     End Try
                 Else
-                    intFont.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item(dff)
+                    intFont.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item(dff).ToString
                 End If
             End With
         Next iLabelCount

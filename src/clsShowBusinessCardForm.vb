@@ -14,7 +14,7 @@ Public Class clsShowBusinessCardForm
     Private MIPrint As New MenuItem
     Private MIClose As New MenuItem
     Private CMMIPrint As New MenuItem
-    Private MainForm As New Form1a
+    Private MainForm As Form1a = CType(Application.OpenForms("Form1a"), Form1a)
 
     Private BottomMargin As Integer
     Private LeftMargin As Integer
@@ -167,6 +167,7 @@ Public Class clsShowBusinessCardForm
         GetGraphics = BCImage.GetThumbnailImage(CardWidth, CardHeight, _
         New System.Drawing.Image.GetThumbnailImageAbort(AddressOf ThumbNailAbort), IntPtr.Zero)
         GetGraphics.Save(Windows.Forms.Application.StartupPath & "/Thumber.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+        BCImage.Dispose()
         Windows.Forms.Application.DoEvents()
 
         Return GetGraphics
@@ -243,8 +244,7 @@ Public Class clsShowBusinessCardForm
     Private Sub MIPrint_Click(ByVal sender As Object, _
     ByVal e As System.EventArgs)
 
-        ' MainForm is a Form1a created along with this object, so its Panel2 is printed, not that
-        ' of any form already shown.
+        ' MainForm is the program's open main window.
         MainForm.PrintBusinessCards(MainForm.Panel2)
 
     End Sub

@@ -3,7 +3,7 @@ Partial Public Class frmThumbs
 
     Dim iSize As Integer = 100
     Dim stPath As String = Application.StartupPath & "/Images"
-    Dim Form1 As New Form1a
+    Dim Form1 As Form1a = CType(Application.OpenForms("Form1a"), Form1a)
     Dim picbox1 As New PictureBox
     Dim GlobPos As Integer
 
@@ -99,11 +99,11 @@ Partial Public Class frmThumbs
                     Dim ilength As Integer
                     sname = Form1.ExtractFileName(stentered)
                     ilength = Microsoft.VisualBasic.Len(sname)
-                    ' Drops the last four characters (the extension and its dot) and prefixes
-                    ' "PB", so "cat.jpg" gives "PBcat" and panel "PanelPBcat". MIDelete_Click
-                    ' rebuilds the panel name as "Panel" & picture box name, so the two schemes
-                    ' must stay in step.
-                    sname = "PB" & Microsoft.VisualBasic.Left(sname, ilength - 4)
+                    ' Prefixes "PB" to the whole file name, so "cat.jpg" gives "PBcat.jpg" and
+                    ' panel "PanelPBcat.jpg", and "cat.gif" beside it gets names of its own.
+                    ' MIDelete_Click rebuilds the panel name as "Panel" & picture box name, so the
+                    ' two schemes must stay in step.
+                    sname = "PB" & sname
                     pictbox.Name = sname
                     fpnlThumb.Name = "Panel" & sname
 
@@ -162,10 +162,9 @@ Partial Public Class frmThumbs
 
     Private Sub MIThumbsLarger_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MIThumbsLarger.Click
         Dim i As Integer
-        ' Old panels are hidden, not removed, so they stay in Controls. Newer panels come after
-        ' them, so a name lookup that keeps its last match finds the visible one.
-        For i = 0 To Me.Controls.Count - 1
-            Me.Controls(i).Visible = False
+        ' Old panels are disposed, which takes them out of Controls, before the new set is drawn.
+        For i = Me.Controls.Count - 1 To 0 Step -1
+            Me.Controls(i).Dispose()
         Next
         ' Grows in steps of 20 up to 500. From 100 that is 20 steps.
         If iSize < 500 Then iSize = iSize + 20
@@ -174,8 +173,8 @@ Partial Public Class frmThumbs
 
     Private Sub MIThumbsSmaller_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MIThumbsSmaller.Click
         Dim i As Integer
-        For i = 0 To Me.Controls.Count - 1
-            Me.Controls(i).Visible = False
+        For i = Me.Controls.Count - 1 To 0 Step -1
+            Me.Controls(i).Dispose()
         Next
         ' Shrinks in steps of 20 down to 60; the thumbs are redrawn even when the limit stops the
         ' change.
@@ -241,11 +240,12 @@ Partial Public Class frmThumbs
                     stDest = stPath & stFilename
                     Try
                         Form1.lbliComp.Text = "Copying " & stSource & Chr(13) & Chr(10) & " to " & stDest
-                        ' A file that fails to copy is skipped and the loop goes on to the next
-                        ' one.
+                        ' A file that fails to copy is reported and skipped, and the loop goes on
+                        ' to the next one.
                         FileCopy(stSource, stDest)
                         Application.DoEvents()
-                    Catch
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Import Image Files")
                     End Try
 
                 Next i
@@ -271,8 +271,8 @@ Partial Public Class frmThumbs
     Public Sub RefreshThumbs()
         Me.Cursor = Cursors.WaitCursor
         Dim i As Integer
-        For i = 0 To Me.Controls.Count - 1
-            Me.Controls(i).Visible = False
+        For i = Me.Controls.Count - 1 To 0 Step -1
+            Me.Controls(i).Dispose()
         Next
         ShowThumbs(stPath, iSize)
         Me.Cursor = Cursors.Arrow
@@ -317,8 +317,8 @@ Partial Public Class frmThumbs
         Dim objForm1PicBox As PictureBox
         objForm1PicBox = Form1.FrontEmpPicBox
 
-        ' The picture box comes from the Form1a created with this form, while the update goes to
-        ' the program's open main window, named Form1a.
+        ' The picture box and the update both belong to the program's open main window, named
+        ' Form1a.
         Me.Close()
         Form1 = CType(Application.OpenForms("Form1a"), Form1a)
         Form1.ThumbsPBUpdate(objForm1PicBox, stSelectedImage, GlobPos)

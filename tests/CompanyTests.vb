@@ -37,6 +37,17 @@ Public Class CompanyTests
         Same("Acme", f.lblFront2.Text, "after a restart")
     End Sub
 
+    Public Sub AddCompanyShowsALabelRowThatFailsToSave()
+        StartProgram()
+        Sql("CREATE TRIGGER refuseFront BEFORE INSERT ON tblFront3 BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Sql("CREATE TRIGGER refuseBack BEFORE INSERT ON tblBack3 BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Dim f As Form1a = StartProgram(keepData:=True)
+        Answer(DialogResult.OK, DialogResult.OK)
+        AddAcme(f)
+        Same(2, Answered.Count, "the front and the back row that failed are shown")
+        Same(1L, Scalar("SELECT COUNT(*) FROM tblBack8 WHERE CoID = 2"), "the other rows are saved")
+    End Sub
+
     Public Sub AddCompanyRefusesANameInUse()
         Dim f As Form1a = StartProgram()
         f.TabControlMain.SelectedTab = f.TabPageAddCompany
@@ -72,6 +83,15 @@ Public Class CompanyTests
         Same(140, f.EditCompPicBox.Height, "logo height")
     End Sub
 
+    Public Sub EditCompanyShowsEmptyFields()
+        StartProgram()
+        Sql("UPDATE tblCompany SET AddressPOBox = NULL, AddressFloor = NULL, Website = NULL")
+        Dim f As Form1a = StartProgram(keepData:=True)
+        f.TabControlMain.SelectedTab = f.TabPageCompany
+        Same("Sample Company", f.txtCompanyName.Text, "the company")
+        Same("", f.txtCompanyPOBox.Text, "its empty PO box")
+    End Sub
+
     Public Sub EditCompanyChangesTheLogo()
         Dim f As Form1a = StartProgram()
         Dim logo As String = NewPicture()
@@ -104,5 +124,25 @@ Public Class CompanyTests
         Same("Acme", f.txtCompanyName.Text, "the first company left is shown")
         Same("Acme", f.lblFront2.Text, "its profile's badge")
         Same("Al  Acmeson", f.lblFront1.Text.Replace("unknown", ""), "the profile left")
+    End Sub
+
+    Public Sub DeleteCompanyStopsAtAFailedStepAndKeepsTheOtherCompanysLabels()
+        Dim f As Form1a = StartProgram()
+        AddAcme(f)
+        AddProfile(f, "Acmeson", 1)
+        Sql("DELETE FROM tblBack1 WHERE CoID = 2")
+        Sql("CREATE TRIGGER keep BEFORE DELETE ON tblEmployee BEGIN SELECT RAISE(ABORT, 'locked'); END")
+        f = StartProgram(keepData:=True)
+        f.TabControlMain.SelectedTab = f.TabPageCompany
+        f.btnNextCompany.PerformClick()
+        Same("Acme", f.txtCompanyName.Text, "company to delete")
+        Answer(DialogResult.OK, DialogResult.OK)
+        f.ButtonNewCompDel.PerformClick()
+        Same(1, Answered.Count, "the failure is shown")
+        Same(1L, Scalar("SELECT COUNT(*) FROM tblCompany WHERE CompanyName = 'Acme'"), "the company is kept with its profile")
+        Sql("DROP TRIGGER keep")
+        f.ButtonNewCompDel.PerformClick()
+        Same(0L, Scalar("SELECT COUNT(*) FROM tblCompany WHERE CompanyName = 'Acme'"), "removed once its profiles can go")
+        Same(1L, Scalar("SELECT COUNT(*) FROM tblBack1 WHERE CoID = 1"), "the other company's back label kept")
     End Sub
 End Class

@@ -51,6 +51,14 @@ Public Class DataTests
         f.txtFind.Text = "Ze"
         Same(1, GridRows(f), "profiles whose last name starts with Ze")
         Same("Zed", f.txtLastName.Text, "the found profile is shown")
+        Sql("ALTER TABLE tblCompany RENAME TO tblAway")
+        Try
+            f.txtFind.Text = "Sa"
+        Catch
+        End Try
+        Sql("ALTER TABLE tblAway RENAME TO tblCompany")
+        f.txtFind.Text = "Ze"
+        Same(1, GridRows(f), "a search after one that failed")
         f.MIShowAll.PerformClick()
         Same(2, GridRows(f), "all profiles again")
         Same(1, f.MICompany0.MenuItems.Count, "one company under Show Company")

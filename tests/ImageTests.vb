@@ -39,6 +39,7 @@ Public Class ImageTests
         Same(IO.Path.GetFileName(picture), Thumb(t, picture).Parent.Controls.OfType(Of Label)().Single().Text, "file name under the thumbnail")
         RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsLarger)
         Same(126, Thumb(t, picture).Parent.Width, "larger thumbs")
+        Same(Thumbs(t).Count, t.Controls.Count, "the old thumbnails are let go")
         RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
         RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
         RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIThumbsSmaller)
@@ -48,11 +49,15 @@ Public Class ImageTests
         Same("Thumbs are small enough", String.Join("|", Answered), "refused below its limit")
         Dim another As String = NewPicture()
         IO.File.Copy(another, IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(another)))
+        IO.File.Copy(another, IO.Path.Combine(ImagesFolder, IO.Path.GetFileNameWithoutExtension(another) & ".gif"))
         RightClick(t.ContextMenuThumbs, Thumb(t, picture), t.MIRefresh)
-        Same(count + 1, Thumbs(t).Count, "refreshed")
-        RightClick(t.ContextMenuThumbs, Thumb(t, another), t.MIDelete)
-        Check(Not IO.File.Exists(IO.Path.Combine(ImagesFolder, IO.Path.GetFileName(another))), "deleted")
-        Same(count, Thumbs(t).Count, "its thumbnail gone")
+        Same(count + 2, Thumbs(t).Count, "refreshed")
+        ' Of two pictures with one name and two types, the one drawn first is deleted.
+        Dim first As String = CStr(Thumbs(t).First(Function(p) IO.Path.GetFileNameWithoutExtension(CStr(p.Tag)) = IO.Path.GetFileNameWithoutExtension(another)).Tag)
+        RightClick(t.ContextMenuThumbs, Thumb(t, first), t.MIDelete)
+        Check(Not IO.File.Exists(first), "deleted")
+        Check(IO.File.Exists(IO.Path.ChangeExtension(first, If(first.EndsWith(".gif"), ".jpg", ".gif"))), "the other type kept")
+        Same(count + 1, Thumbs(t).Count, "its thumbnail gone")
     End Sub
 
     Public Sub SelectImageMakesItTheProfilesPhoto()

@@ -66,6 +66,13 @@ Public Class ProfileTests
         Same(New Date(2029, 1, 15), CDate(Scalar("SELECT ExpDate FROM tblEmployee WHERE LastName = 'Young'")), "its own date")
         Same(photo, Scalar("SELECT ImageFileFront FROM tblEmployee WHERE LastName = 'Young'"), "its picture")
         Same("", f.TxtAddEmpLastName.Text, "the tab is emptied")
+        f.TabControlMain.SelectedTab = f.TabPageAddEmployee
+        f.TxtAddEmpLastName.Text = "Young"
+        f.TxtAddEmpFirstName.Text = "Bob"
+        Answer(DialogResult.OK)
+        f.BtnAddEmpDone.PerformClick()
+        Same("Profile # 1 of 2 Profiles", f.lblBind.Text, "a second Young, with Young still in the search box")
+        Same("Ann", f.txtFirstName.Text, "the boxes show profile 1, as the badge does")
     End Sub
 
     Public Sub AddNewProfileWithoutDateGetsOneYearAndAbortEmpties()

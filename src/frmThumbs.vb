@@ -96,9 +96,7 @@ Partial Public Class frmThumbs
 
                     '****** Names For Thumb and The Panel Its Contained In ******
                     Dim sname As String
-                    Dim ilength As Integer
                     sname = Form1.ExtractFileName(stentered)
-                    ilength = Microsoft.VisualBasic.Len(sname)
                     ' Prefixes "PB" to the whole file name, so "cat.jpg" gives "PBcat.jpg" and
                     ' panel "PanelPBcat.jpg", and "cat.gif" beside it gets names of its own.
                     ' MIDelete_Click rebuilds the panel name as "Panel" & picture box name, so the
@@ -320,7 +318,6 @@ Partial Public Class frmThumbs
         ' The picture box and the update both belong to the program's open main window, named
         ' Form1a.
         Me.Close()
-        Form1 = CType(Application.OpenForms("Form1a"), Form1a)
         Form1.ThumbsPBUpdate(objForm1PicBox, stSelectedImage, GlobPos)
 
     End Sub

@@ -1,13 +1,4 @@
-Imports System
-Imports System.Data
 Imports System.Data.OleDb
-Imports System.Data.SqlClient
-Imports System.Data.Sql
-Imports System.Drawing
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Graphics
-Imports System.Drawing.Printing
-Imports System.Drawing.Color
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

@@ -1,32 +1,3 @@
-Imports System
-Imports System.Drawing
-Imports System.Drawing.Drawing2D.CustomLineCap
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Drawing2D.LineCap
-Imports System.Drawing.Image
-Imports System.Drawing.Drawing2D.Matrix
-Imports System.Drawing.Drawing2D.FillMode
-Imports System.Drawing.Drawing2D.MatrixOrder
-Imports System.Drawing.Drawing2D.DashCap
-Imports System.Drawing.PointF
-Imports System.Drawing.Bitmap
-Imports System.Drawing.Imaging
-Imports System.Drawing.Printing
-Imports System.Drawing.Color
-Imports System.IO.File
-Imports System.Media
-Imports System.Random
-Imports System.Runtime.InteropServices
-Imports System.Math
-Imports System.Security.Cryptography
-
-Imports System.Data
-Imports System.Data.DataTable
-Imports System.Data.DataRow
-Imports System.Data.DataColumn
-Imports System.Data.OleDb
-Imports System.Data.OleDb.OleDbConnection
-Imports System.Data.OleDb.OleDbCommandBuilder
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

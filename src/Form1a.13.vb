@@ -1,11 +1,6 @@
 #Region "Imported Namespaces"
 
 Imports System.Data.OleDb
-Imports System.Data.OleDb.OleDbConnection
-Imports System.Drawing.Printing
-Imports System.IO
-Imports System.Windows.Forms.Control.ControlCollection
-Imports System.Drawing.Drawing2D
 
 #End Region
 

@@ -1,6 +1,4 @@
-Imports System.Data
 Imports System.Data.OleDb
-Imports System.Drawing.Color
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

@@ -1,9 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Drawing.Printing
-Imports System.IO 'Input/Output namespace must be referenced
-Imports System.Drawing
-Imports System.Drawing.Imaging
-Imports System.Runtime.InteropServices
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

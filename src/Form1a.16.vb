@@ -1,8 +1,5 @@
-Imports System.Data.oledb
+Imports System.Data.OleDb
 Imports VB = Microsoft.VisualBasic
-Imports System.IO
-Imports System.Drawing.Printing
-Imports System.Data.Odbc
 
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form

@@ -1,11 +1,3 @@
-Imports System.IO
-Imports System.ComponentModel
-Imports System.Data.OleDb
-Imports System.Drawing.Image
-Imports System.Drawing.Printing
-Imports System.Drawing.Drawing2D
-Imports Microsoft.Win32
-
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

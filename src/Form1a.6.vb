@@ -1,9 +1,5 @@
 Option Explicit On 
 
-Imports System.Data.OleDb
-Imports System.Drawing.Printing
-Imports System.Drawing
-
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

@@ -1,12 +1,5 @@
 Option Explicit On 
 
-Imports System
-Imports System.Data.OleDb
-Imports System.ComponentModel
-Imports System.IO
-Imports System.Drawing.Printing
-Imports Microsoft.Win32
-
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

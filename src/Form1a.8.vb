@@ -1,8 +1,4 @@
-Imports System
-Imports System.Data
 Imports System.Data.OleDb
-Imports Microsoft.VisualBasic
-Imports System.Net.Mail
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

@@ -1,10 +1,3 @@
-Imports System.Drawing.Printing
-Imports System.IO
-Imports System.IO.IsolatedStorage
-Imports System.Security
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports System.Security.Cryptography
-Imports Microsoft.VisualBasic.FileIO
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,3 @@
-Imports System.Drawing.Printing.PrintDocument
-Imports System.Drawing.Bitmap
-Imports System.Drawing.Graphics
-Imports System.Drawing.Image
-
 ''' <summary>
 ''' Captures a panel as it appears on screen and prints it ten times in a two-column grid.
 ''' </summary>

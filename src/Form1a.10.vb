@@ -6,11 +6,11 @@ Partial Public Class Form1a
         Dim DSCurrent As DataSet
         Dim lngImageHeight As Integer
         Dim counter As Integer = 1
-        Dim elevel As Int16
-        Dim thelabel5 As Label
+        Dim iFontStyle As Int16
+        Dim lblCurrent As Label
         Dim bigImage As Image
         Dim smallImage As Image
-        Dim sin As Single
+        Dim sngFontSize As Single
         Dim stFontSize As String
         Dim stFontColor As String
         Dim stFontStyle As String
@@ -40,10 +40,10 @@ Partial Public Class Form1a
                     If InStr(StringName, LabelNumberString) <> 0 Then
                         ' The label's name with "lbl" turned into "tbl" is the table name used to
                         ' pick its template DataSet. For example, "lbl3" gives "tbl3".
-                        thelabel5 = Me.Panel3.Controls.Item(LabelCount)
+                        lblCurrent = Me.Panel3.Controls.Item(LabelCount)
 
                         Try
-                            thelabel5.Cursor = New System.Windows.Forms.Cursor("rMouse5.cur")
+                            lblCurrent.Cursor = New System.Windows.Forms.Cursor("rMouse5.cur")
                         Catch
                         End Try
 
@@ -61,7 +61,7 @@ Partial Public Class Form1a
 
             'Font Style
 
-            stName = thelabel5.Name
+            stName = lblCurrent.Name
             ' The template is the DSBack set whose first table has that name, and a later match
             ' overrides an earlier one. All eight sets must be loaded, since each one is read
             ' here.
@@ -118,17 +118,17 @@ Partial Public Class Form1a
             ' Back3FontStyle, Back3FontColor, Back3DataField and Back3DataTable.
             stFont = DSCurrent.Tables(0).Rows(correctPos - 1).Item("Back" + LabelNumberString + "Font")
             stFontSize = DSCurrent.Tables(0).Rows(correctPos - 1).Item("Back" + LabelNumberString + "FontSize")
-            sin = Convert.ToSingle(stFontSize)
+            sngFontSize = Convert.ToSingle(stFontSize)
             stFontStyle = DSCurrent.Tables(0).Rows(correctPos - 1).Item("Back" + LabelNumberString + "FontStyle")
             ' The number is taken as FontStyle flags: 0 regular, 1 bold, 2 italic, 4 underline, 8
             ' strikeout. A stored 3 gives bold italic.
-            elevel = Convert.ToInt16(stFontStyle)
+            iFontStyle = Convert.ToInt16(stFontStyle)
             stFontColor = DSCurrent.Tables(0).Rows(correctPos - 1).Item("Back" + LabelNumberString + "FontColor")
 
             ' The size is in pixels, not points, so a stored 12 shows like a 9 point font on a 96
             ' dpi screen.
-            thelabel5.Font = New Font(stFont, sin, elevel, GraphicsUnit.Pixel)
-            Call ParseLabelColorFromDB(stFontColor, thelabel5)
+            lblCurrent.Font = New Font(stFont, sngFontSize, iFontStyle, GraphicsUnit.Pixel)
+            Call ParseLabelColorFromDB(stFontColor, lblCurrent)
 
             Dim DSGlobal1 As DataSet = Me.DSGlobal
             Dim DSCompany1 As DataSet = Me.DSCompany
@@ -143,33 +143,33 @@ Partial Public Class Form1a
             ' value is not read. Profile and company rows are the 1-based positions iGlobPos and
             ' iCompPos.
             If DataField = "ExpDate" Then
-                thelabel5.Text = "Expires: " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("ExpDate")
+                lblCurrent.Text = "Expires: " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("ExpDate")
 
             ElseIf DataField = "LastFirstMiddle" Then
-                thelabel5.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ", " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("Middle")
+                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ", " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("Middle")
             ElseIf DataField = "LastFirst" Then
-                thelabel5.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ",  " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName")
+                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ",  " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName")
             ElseIf DataField = "FirstMiddleLast" Then
-                thelabel5.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("Middle") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName")
+                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("Middle") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName")
             ElseIf DataField = "FirstLast" Then
-                thelabel5.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName")
+                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName")
             ElseIf DataField = "AddressCityStateZip" Then
-                thelabel5.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressState") & "   " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressZip")
+                lblCurrent.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressState") & "   " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressZip")
 
             ElseIf DataField = "AddressCityState" Then
-                thelabel5.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressState")
+                lblCurrent.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressState")
             ElseIf DataTable = "DSGlobal" Then
                 ' Any failure reading a profile field leaves the label blank and the loop goes on,
                 ' for example when a template names a column the profile table lacks.
                 Try
-                    thelabel5.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item(DataField)
+                    lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item(DataField)
                 Catch
-                    thelabel5.Text = ""
+                    lblCurrent.Text = ""
                 End Try
             Else
                 ' Company fields have no such fallback, so a missing column here stops the whole
                 ' method, while a null value gives an empty line.
-                thelabel5.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item(DataField).ToString
+                lblCurrent.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item(DataField).ToString
             End If
 
             ' There are eight passes, one per back label numbered 1 to 8.

@@ -175,7 +175,7 @@ Partial Public Class Form1a
         SurroundObject(10, 5, 8, PanelPrint)
         'note: this routine is same as Preview printing for image back
     End Sub        'key routine
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
+    Private Sub PrintDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
         ' The 20, 20 offset is in the page units of e.Graphics. HasMorePages stays False, so each
         ' print job is one page.
         e.Graphics.DrawImage(Print_Image, 20, 20)   'print the object created by wuRenderToBitmap() for printing
@@ -270,7 +270,7 @@ Partial Public Class Form1a
         ' The add-employee company list is rebuilt whether or not the update went through.
         PopulateComboBoxAddEmpCompany()
     End Sub
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackPrev.Click
+    Private Sub btnBackPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackPrev.Click
         Dim myNowPos As Integer
         ' Pending edits are handled before the position changes, so they apply to the record being
         ' left.
@@ -284,7 +284,7 @@ Partial Public Class Form1a
         PreviousNextButtons()       'src 
         PopulateTextBoxes(myNowPos)   'object was reduced so populate with current record
     End Sub
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackNext.Click
+    Private Sub btnBackNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackNext.Click
         'take care of any changes saved or not
         Dim myNowPos As Integer
         Dim MaxCntr As Integer

@@ -17,15 +17,15 @@ Partial Public Class Form1a
         daGlobal.Fill(DSGlobal, "tblEmployee")                      '' - A collect of tables
         '2. Getting a datarow object to manipulate tbl that is in DSGlobal; making it the typeset of tblEmployee
 
-        Dim tblpick = DSGlobal.Tables(0)  'a tabel
-        Dim newRowPick = tblpick.NewRow  'meta data for table in dataset table picks are based on dataset requirements
+        Dim tblEmployee = DSGlobal.Tables(0)  'a tabel
+        Dim newEmployeeRow = tblEmployee.NewRow  'meta data for table in dataset table picks are based on dataset requirements
 
         '3. Adding other variables.
         Dim index As Integer
         Dim dateNow As New Date
 
         Dim DLNum As Integer = (DSGlobal.Tables(0).Rows.Count)
-        Dim strComputerComboBoxValue = ComboBoxAddEmpCompany.Text
+        Dim strCompanyComboBoxValue = ComboBoxAddEmpCompany.Text
         Dim CompIndex, CompanyId As Integer
         Dim rowCount As Integer = 0
 '4. Establishing variable CompanyID by using combobox. 
@@ -33,7 +33,7 @@ Partial Public Class Form1a
         ' There is no Exit For, so if two companies share a name, the CompanyID of the last one is
         ' kept.
         For index = 0 To rowCount '- don't need to +2 since dataset is zero based.  and .count will give the total number
-            If DSCompany.Tables(0).Rows(index).Item("CompanyName") = strComputerComboBoxValue Then
+            If DSCompany.Tables(0).Rows(index).Item("CompanyName") = strCompanyComboBoxValue Then
                 CompanyId = DSCompany.Tables(0).Rows(index).Item("CompanyID")
             End If
         Next
@@ -47,12 +47,12 @@ Partial Public Class Form1a
         If CompIndex < 0 Or CompIndex > rowCount Then
             CompIndex = 0
         End If
-        newRowPick("CompanyID") = CompIndex  ' tells datarow 2nd colume is equal to itemvalue
+        newEmployeeRow("CompanyID") = CompIndex  ' tells datarow 2nd colume is equal to itemvalue
         'careful combobox value is text
         If Len(TxtAddEmpCoID.Text) > 0 Then
-            newRowPick("CoIDNumber") = TxtAddEmpCoID.Text
+            newEmployeeRow("CoIDNumber") = TxtAddEmpCoID.Text
         Else
-            newRowPick("CoIDNumber") = "unknown"
+            newEmployeeRow("CoIDNumber") = "unknown"
         End If
 
         Call GetDateYear(dateNow)  'not usefull now because no date variables
@@ -60,31 +60,31 @@ Partial Public Class Form1a
             ' If the text cannot be converted for the ExpDate column, the assignment throws and
             ' today's date is stored instead.
             Try
-                newRowPick("ExpDate") = TxtAddEmpExpDate.Text
+                newEmployeeRow("ExpDate") = TxtAddEmpExpDate.Text
             Catch
-                newRowPick("ExpDate") = Today
+                newEmployeeRow("ExpDate") = Today
             End Try
         Else
-            newRowPick("ExpDate") = dateNow 'careful when using Date.Now. Since function 3/23/2003 6:42:22
+            newEmployeeRow("ExpDate") = dateNow 'careful when using Date.Now. Since function 3/23/2003 6:42:22
         End If
-        newRowPick("CompanyID") = CompanyId  'new entry stores the 7th number in table
+        newEmployeeRow("CompanyID") = CompanyId  'new entry stores the 7th number in table
         If Len(TxtAddEmpLastName.Text) > 0 Then
-            newRowPick("LastName") = TxtAddEmpLastName.Text
+            newEmployeeRow("LastName") = TxtAddEmpLastName.Text
         Else
-            newRowPick("LastName") = "unknown"
+            newEmployeeRow("LastName") = "unknown"
         End If
         If Len(TxtAddEmpFirstName.Text) > 0 Then
-            newRowPick("FirstName") = TxtAddEmpFirstName.Text
+            newEmployeeRow("FirstName") = TxtAddEmpFirstName.Text
         Else
-            newRowPick("FirstName") = "unknown"
+            newEmployeeRow("FirstName") = "unknown"
         End If
 
 
 
         If Len(TxtAddEmpMI.Text) > 0 Then
-            newRowPick("Middle") = TxtAddEmpMI.Text
+            newEmployeeRow("Middle") = TxtAddEmpMI.Text
         Else
-            newRowPick("Middle") = "unknown"
+            newEmployeeRow("Middle") = "unknown"
         End If
 
         Dim stFileName As String, stFilePath As String, PicName As String
@@ -94,56 +94,56 @@ Partial Public Class Form1a
         ' The one chosen picture is used for both the front and the back image. Without one, both
         ' point at the default file in the Images folder under the startup path.
         If Len(stFileName) > 0 Then
-            newRowPick("ImageFileFront") = stFileName 'if it is something it stores it
-            newRowPick("ImageFileBack") = stFileName
+            newEmployeeRow("ImageFileFront") = stFileName 'if it is something it stores it
+            newEmployeeRow("ImageFileBack") = stFileName
         Else
-            newRowPick("ImageFileFront") = stFilePath + PicName ' Images built into application
-            newRowPick("ImageFileBack") = stFilePath + PicName
+            newEmployeeRow("ImageFileFront") = stFilePath + PicName ' Images built into application
+            newEmployeeRow("ImageFileBack") = stFilePath + PicName
         End If
 
         If Len(TxtAddEmpPosition.Text) > 0 Then
-            newRowPick("Position1") = TxtAddEmpPosition.Text
+            newEmployeeRow("Position1") = TxtAddEmpPosition.Text
         Else
-            newRowPick("Position1") = "unknown"
+            newEmployeeRow("Position1") = "unknown"
         End If
         If Len(TxtAddEmpDLNum.Text) > 0 Then
-            newRowPick("DLNumber") = TxtAddEmpDLNum.Text
+            newEmployeeRow("DLNumber") = TxtAddEmpDLNum.Text
         Else
-            newRowPick("DLNumber") = "unknown"
+            newEmployeeRow("DLNumber") = "unknown"
         End If
         If Len(TxtAddEmpCoID.Text) > 0 Then
-            newRowPick("CoIDNumber") = TxtAddEmpCoID.Text
+            newEmployeeRow("CoIDNumber") = TxtAddEmpCoID.Text
         Else
-            newRowPick("CoIDNumber") = "unknown"
+            newEmployeeRow("CoIDNumber") = "unknown"
         End If
         ' Every new employee starts with MiscNumber "1".
-        newRowPick("MiscNumber") = "1"
+        newEmployeeRow("MiscNumber") = "1"
 
         If Len(TxtAddEmpTelExt.Text) > 0 Then
-            newRowPick("TelNumber") = TxtAddEmpTelExt.Text
+            newEmployeeRow("TelNumber") = TxtAddEmpTelExt.Text
         Else
-            newRowPick("TelNumber") = "unknown"
+            newEmployeeRow("TelNumber") = "unknown"
         End If
 
         If Len(TxtAddEmpDivision.Text) > 0 Then
-            newRowPick("Division") = TxtAddEmpDivision.Text
+            newEmployeeRow("Division") = TxtAddEmpDivision.Text
         Else
-            newRowPick("Division") = "unknown"
+            newEmployeeRow("Division") = "unknown"
         End If
 
         If Len(TxtAddEmpTitle.Text) > 0 Then
-            newRowPick("Title1") = TxtAddEmpTitle.Text
+            newEmployeeRow("Title1") = TxtAddEmpTitle.Text
         Else
-            newRowPick("Title1") = "unknown"
+            newEmployeeRow("Title1") = "unknown"
         End If
         If Len(TxtAddEmpEMail.Text) > 0 Then
-            newRowPick("EMail") = TxtAddEmpEMail.Text
+            newEmployeeRow("EMail") = TxtAddEmpEMail.Text
         Else
-            newRowPick("EMail") = "unknown"
+            newEmployeeRow("EMail") = "unknown"
         End If
 
-        '4. use tblPicks object with newRowPick appended using Rows collection 
-        tblpick.Rows.Add(newRowPick) '- adds all the data in DSGlobal
+        '4. use tblPicks object with newEmployeeRow appended using Rows collection 
+        tblEmployee.Rows.Add(newEmployeeRow) '- adds all the data in DSGlobal
         '5. Saving work - the connect. Control flow for error checking or exception checking or modality?
 
         Try
@@ -495,7 +495,7 @@ Partial Public Class Form1a
         Call ChangeCompanyDataSource(stLblField, stControl)
     End Sub
 
-    Private Sub MenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MICompName.Click
+    Private Sub MICompName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MICompName.Click
         Dim stLblField, stControl As String
         stLblField = "CompanyName"
         stControl = ContextMenuLabel.SourceControl.Name
@@ -646,7 +646,7 @@ Partial Public Class Form1a
         Call ChangeEmployeeDataSource(stLblField, stControl)
     End Sub
 
-    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIEmpTitle.Click
+    Private Sub MIEmpTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MIEmpTitle.Click
         Dim stLblField, stControl As String
         stLblField = "Title1"
         stControl = ContextMenuLabel.SourceControl.Name
@@ -729,7 +729,7 @@ Partial Public Class Form1a
     ''' </summary>
     Private Sub btnFrontPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFrontPrev.Click
         Me.Cursor = Cursors.WaitCursor
-        Call btnPrevious_Click(sender, e)
+        Call btnBackPrev_Click(sender, e)
         Me.Cursor = Cursors.Arrow
     End Sub
 
@@ -738,7 +738,7 @@ Partial Public Class Form1a
     ''' </summary>
     Private Sub btnFrontNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFrontNext.Click
         Me.Cursor = Cursors.WaitCursor
-        Call btnNext_Click(sender, e)
+        Call btnBackNext_Click(sender, e)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -600,7 +600,7 @@ Partial Public Class Form1a
     End Sub
 
     Public Class WheelEventClass
-        Public Sub ScroolThatMouse(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Public Sub ScrollThatMouse(ByVal sender As System.Object, ByVal e As System.EventArgs)
         End Sub
     End Class
     Public Delegate Sub MouseWheelEventHandler(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -8,7 +8,7 @@ Partial Public Class Form1a
         Dim pct As Integer            'Generic variable
         Dim ftn As Integer            'Current Control Number
         Dim fts As Int16              'Iteged FontStyle
-        Dim intFont As Label          'LabelFront1 - LabelFront7
+        Dim lblCurrent As Label       'lblFront1 - lblFront7
         Dim ImageSource As System.Drawing.Image
         Dim ImageTarget As System.Drawing.Image
         Dim ImageSourceEmp As System.Drawing.Image
@@ -25,7 +25,7 @@ Partial Public Class Form1a
         Dim dft As String             'DataTable
         Dim dff As String             'DataField
         Dim dft1 As String            'Front Data Table Name
-        Dim Tablenamex As String      'Standard Table name
+        Dim stLabelNumber As String   'Label number as text
         Dim intTable As Integer       'Counter for CoID
         Dim intRowCount As Integer    'Front Row Count of Table
         Dim intRow As Integer         'Current Cell
@@ -34,16 +34,16 @@ Partial Public Class Form1a
 
         For iLabelCount = 1 To 7
             ftn = iLabelCount
-            tablenamex = ftn.ToString
+            stLabelNumber = ftn.ToString
             iLabelCount1 = Me.Panel2.Controls.Count
             For pct = 0 To iLabelCount1 - 1
                 c = Me.Panel2.Controls().Item(pct).Name
                 If InStr(c, "lbl", CompareMethod.Binary) <> 0 Then
-                    If InStr(c, tablenamex, CompareMethod.Binary) <> 0 Then
-                        intFont = Me.Panel2.Controls().Item(pct)
+                    If InStr(c, stLabelNumber, CompareMethod.Binary) <> 0 Then
+                        lblCurrent = Me.Panel2.Controls().Item(pct)
                         Try
                             ' A missing or unreadable cursor file leaves the default cursor.
-                            intFont.Cursor = New Cursor("rMouse5.cur")
+                            lblCurrent.Cursor = New Cursor("rMouse5.cur")
                         Catch
                         End Try
                         ' The front DataSet is chosen by its first table's name. That name must be
@@ -53,7 +53,7 @@ Partial Public Class Form1a
                     End If
                 End If
             Next pct
-            ac = intFont.Name
+            ac = lblCurrent.Name
             If DSFront1.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront1
             If DSFront2.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront2
             If DSFront3.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront3
@@ -72,21 +72,21 @@ Partial Public Class Form1a
                 End If
             Next
 
-            ff = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & tablenamex & "Font")
-            fss = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & tablenamex & "FontSize")
+            ff = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & stLabelNumber & "Font")
+            fss = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & stLabelNumber & "FontSize")
             fs = Convert.ToSingle(fss)
-            fst = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & tablenamex & "FontStyle")
+            fst = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & stLabelNumber & "FontStyle")
             fts = Convert.ToInt16(fst)
-            fc = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & tablenamex & "FontColor")
+            fc = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & stLabelNumber & "FontColor")
 
             ' The stored style is an Int16 of FontStyle flags that can be combined. For example, 3
             ' is Bold plus Italic.
-            intFont.Font = New Font(ff, fs, fts, GraphicsUnit.Point)
-            ParseLabelColorFromDB(fc, intFont)
+            lblCurrent.Font = New Font(ff, fs, fts, GraphicsUnit.Point)
+            ParseLabelColorFromDB(fc, lblCurrent)
 
             With Me.DSGlobal
-                dff = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & tablenamex & "DataField")
-                dft = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & tablenamex & "DataTable")
+                dff = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & stLabelNumber & "DataField")
+                dft = DSWorking.Tables(0).Rows(intRow - 1).Item("Front" & stLabelNumber & "DataTable")
                 ' iCompPos and iGlobPos are 1-based, so 1 is taken off when indexing rows.
                 lbliComp.Text = "iCompPos = " & Me.iCompPos & " CompanyID = " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("CompanyID")
                 lbliComp.Text = lbliComp.Text & " " & DSWorking.Tables(0).TableName & " = " & DSWorking.Tables(0).Rows(intRow - 1).Item("CoID")
@@ -94,30 +94,30 @@ Partial Public Class Form1a
                 ' These composite field names are handled before DataTable is looked at, so they
                 ' apply whichever table is stored for the row.
                 If dff = "ExpDate" Then
-                    intFont.Text = "Expires: " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("ExpDate")
+                    lblCurrent.Text = "Expires: " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("ExpDate")
                 ElseIf dff = "LastFirstMiddle" Then
-                    intFont.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName") & ", " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("Middle")
+                    lblCurrent.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName") & ", " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("Middle")
                 ElseIf dff = "LastFirst" Then
-                    intFont.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName") & ",  " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName")
+                    lblCurrent.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName") & ",  " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName")
                 ElseIf dff = "FirstMiddleLast" Then
-                    intFont.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("Middle") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName")
+                    lblCurrent.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("Middle") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName")
                 ElseIf dff = "FirstLast" Then
-                    intFont.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName")
+                    lblCurrent.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("FirstName") & " " & Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1)("LastName")
                 ElseIf dff = "AddressCityStateZip" Then
-                    intFont.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressCity") & ", " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressState") & "   " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressZip")
+                    lblCurrent.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressCity") & ", " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressState") & "   " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressZip")
                 ElseIf dff = "AddressCityState" Then
-                    intFont.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressCity") & ", " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressState")
+                    lblCurrent.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressCity") & ", " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("AddressState")
                 ElseIf dft = "DSGlobal" Then
                     ' A missing member column or a null value gives an empty line. Company fields
                     ' have no such fallback, so a missing column there raises an error, while a null
                     ' value gives an empty line.
                     Try
-                        intFont.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1).Item(dff)
+                        lblCurrent.Text = Me.DSGlobal.Tables(0).Rows(Me.iGlobPos - 1).Item(dff)
                     Catch
-                        intFont.Text = ""
+                        lblCurrent.Text = ""
                     End Try
                 Else
-                    intFont.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item(dff).ToString
+                    lblCurrent.Text = Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item(dff).ToString
                 End If
             End With
         Next iLabelCount

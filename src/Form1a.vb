@@ -194,8 +194,8 @@ Partial Public Class Form1a
 
 
 #Region " Handling Mouse wheel event "
-    Private fds As WheelEventClass
-    Private mohandler As MouseWheelEventHandler
+    Private wheelEvents As WheelEventClass
+    Private wheelHandler As MouseWheelEventHandler
 
     ''' <summary>
     ''' Calls the shell32 export OpenAs_RunDLL under the name OpenWithDialog, which shows the

@@ -27,24 +27,24 @@ Public Class clsBusinessCardPrint
     ByVal e As Drawing.Printing.PrintPageEventArgs)
 
         Dim LeftMarg As Integer = 50
-        Dim lNIAgentX As Integer
+        Dim CardLeft As Integer
         Dim NWidth As Integer
         Dim NGap As Integer = 4 'gap horizontal btw Image
         Dim NVertGap As Integer = 4
         Dim labelcount As Integer
-        Dim NIAgentY As Integer = 52
+        Dim CardTop As Integer = 52
 
-        lNIAgentX = LeftMarg 'left margin.
+        CardLeft = LeftMarg 'left margin.
         NWidth = Print_Image.Width
         For labelcount = 0 To 9
             ' Cards are drawn 4 units larger than the image, and the step is the width plus a gap
             ' of 4, so neighbouring cards meet edge to edge.
-            e.Graphics.DrawImage(Print_Image, lNIAgentX, NIAgentY, Print_Image.Width + 4, Print_Image.Height + 4)
-            lNIAgentX = lNIAgentX + NWidth + NGap
+            e.Graphics.DrawImage(Print_Image, CardLeft, CardTop, Print_Image.Width + 4, Print_Image.Height + 4)
+            CardLeft = CardLeft + NWidth + NGap
             'Check for page width 
-            If lNIAgentX > (LeftMarg + 2 * NWidth) Then
-                lNIAgentX = LeftMarg
-                NIAgentY = NIAgentY + Print_Image.Height + NVertGap
+            If CardLeft > (LeftMarg + 2 * NWidth) Then
+                CardLeft = LeftMarg
+                CardTop = CardTop + Print_Image.Height + NVertGap
             End If
         Next
     End Sub

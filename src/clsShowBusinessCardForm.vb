@@ -119,24 +119,24 @@ Public Class clsShowBusinessCardForm
         Dim NVertGap As Integer = iVertGap
         Dim NGap As Integer = iHorzGap 'gap horizontal btw Image
         Dim labelcount As Integer
-        Dim lNIAgentX As Integer
-        Dim NIAgentY As Integer
+        Dim CardLeft As Integer
+        Dim CardTop As Integer
         Dim NWidth As Integer
 
-        lNIAgentX = LeftMargin 'left margin.
-        NIAgentY = TopMargin
+        CardLeft = LeftMargin 'left margin.
+        CardTop = TopMargin
 
 
         NWidth = Print_Image.Width
         For labelcount = 0 To 9
 
             ' Each card is scaled to CardWidth by CardHeight, whatever the size of the image.
-            e.Graphics.DrawImage(Print_Image, lNIAgentX, NIAgentY, CardWidth, CardHeight)
-            lNIAgentX = lNIAgentX + CardWidth + NGap
+            e.Graphics.DrawImage(Print_Image, CardLeft, CardTop, CardWidth, CardHeight)
+            CardLeft = CardLeft + CardWidth + NGap
             'Check for page width 
-            If lNIAgentX > (LeftMargin + CardWidth + NGap) Then
-                lNIAgentX = LeftMargin
-                NIAgentY = NIAgentY + CardHeight + NVertGap
+            If CardLeft > (LeftMargin + CardWidth + NGap) Then
+                CardLeft = LeftMargin
+                CardTop = CardTop + CardHeight + NVertGap
             End If
 
         Next

@@ -184,7 +184,7 @@ Partial Public Class frmThumbs
         ShowThumbs(stPath, iSize)
     End Sub
 
-    Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuClose.Click
+    Private Sub MenuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuClose.Click
         ActiveForm.Close()
     End Sub
 

@@ -65,28 +65,28 @@ Partial Public Class Form1a
             ' The template is the DSBack set whose first table has that name, and a later match
             ' overrides an earlier one. All eight sets must be loaded, since each one is read
             ' here.
-            If Me.DSBack1.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack1.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack1
             End If
-            If Me.DSBack2.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack2.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack2
             End If
-            If Me.DSBack3.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack3.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack3
             End If
-            If Me.DSBack4.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack4.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack4
             End If
-            If Me.DSBack5.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack5.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack5
             End If
-            If Me.DSBack6.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack6.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack6
             End If
-            If Me.DSBack7.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack7.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack7
             End If
-            If Me.DSBack8.Tables(0).TableName.ToString = tblname Then
+            If Me.DSBack8.Tables(0).TableName = tblname Then
                 DSCurrent = Me.DSBack8
             End If
             ' The template's CoID is compared with the company row's CompPos column, not with its
@@ -130,9 +130,6 @@ Partial Public Class Form1a
             lblCurrent.Font = New Font(stFont, sngFontSize, iFontStyle, GraphicsUnit.Pixel)
             Call ParseLabelColorFromDB(stFontColor, lblCurrent)
 
-            Dim DSGlobal1 As DataSet = Me.DSGlobal
-            Dim DSCompany1 As DataSet = Me.DSCompany
-
             Dim DataField As String
 
             DataField = DSCurrent.Tables(0).Rows(correctPos - 1).Item("Back" + LabelNumberString + "DataField")
@@ -143,33 +140,33 @@ Partial Public Class Form1a
             ' value is not read. Profile and company rows are the 1-based positions iGlobPos and
             ' iCompPos.
             If DataField = "ExpDate" Then
-                lblCurrent.Text = "Expires: " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("ExpDate")
+                lblCurrent.Text = "Expires: " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("ExpDate")
 
             ElseIf DataField = "LastFirstMiddle" Then
-                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ", " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("Middle")
+                lblCurrent.Text = DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ", " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("Middle")
             ElseIf DataField = "LastFirst" Then
-                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ",  " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName")
+                lblCurrent.Text = DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("LastName") & ",  " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("FirstName")
             ElseIf DataField = "FirstMiddleLast" Then
-                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("Middle") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName")
+                lblCurrent.Text = DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("Middle") & " " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("LastName")
             ElseIf DataField = "FirstLast" Then
-                lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item("LastName")
+                lblCurrent.Text = DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("FirstName") & " " & DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("LastName")
             ElseIf DataField = "AddressCityStateZip" Then
-                lblCurrent.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressState") & "   " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressZip")
+                lblCurrent.Text = DSCompany.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany.Tables(0).Rows(iCompPos - 1).Item("AddressState") & "   " & DSCompany.Tables(0).Rows(iCompPos - 1).Item("AddressZip")
 
             ElseIf DataField = "AddressCityState" Then
-                lblCurrent.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany1.Tables(0).Rows(iCompPos - 1).Item("AddressState")
+                lblCurrent.Text = DSCompany.Tables(0).Rows(iCompPos - 1).Item("AddressCity") & ", " & DSCompany.Tables(0).Rows(iCompPos - 1).Item("AddressState")
             ElseIf DataTable = "DSGlobal" Then
                 ' Any failure reading a profile field leaves the label blank and the loop goes on,
                 ' for example when a template names a column the profile table lacks.
                 Try
-                    lblCurrent.Text = DSGlobal1.Tables(0).Rows(iGlobPos - 1).Item(DataField)
+                    lblCurrent.Text = DSGlobal.Tables(0).Rows(iGlobPos - 1).Item(DataField)
                 Catch
                     lblCurrent.Text = ""
                 End Try
             Else
                 ' Company fields have no such fallback, so a missing column here stops the whole
                 ' method, while a null value gives an empty line.
-                lblCurrent.Text = DSCompany1.Tables(0).Rows(iCompPos - 1).Item(DataField).ToString
+                lblCurrent.Text = DSCompany.Tables(0).Rows(iCompPos - 1).Item(DataField).ToString
             End If
 
             ' There are eight passes, one per back label numbered 1 to 8.

@@ -331,7 +331,7 @@ Partial Public Class Form1a
         ' leaves it open, so it is closed after the last read.
         connect.Open()
         adaptor.Fill(DSGlobal, "tblEmployee")
-        Dim iTotalRecords As Integer = CInt(DSGlobal.Tables(0).Rows.Count)
+        Dim iTotalRecords As Integer = DSGlobal.Tables(0).Rows.Count
         adaptorComp.Fill(DSCompany)
         adaptorFront1.Fill(DSFront1, "tblFront1")
         adaptorFront2.Fill(DSFront2, "tblFront2")
@@ -459,7 +459,7 @@ Partial Public Class Form1a
         Dim iPos As Integer
         Dim clrDefault As Color
         Dim stColor As String
-        Dim stControl As String = cControl.Name.ToString
+        Dim stControl As String = cControl.Name
         Dim stTable As String
         ' Label names must be lbl, then Front or Back, then a number: lblBack3 gives iPos 2 and
         ' table tblBack3. Other names make CInt throw, and a name with neither word leaves DSTable

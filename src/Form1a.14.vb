@@ -2,8 +2,7 @@ Imports System.Data.OleDb
 Partial Public Class Form1a
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveNewEmployee2()          '0. Original code is not using Dataset, erased.
-        '1. Initialize variables, Dataset Data Variable DSGLobal as new dataset
+    Private Sub SaveNewEmployee2()
         Dim strSQL As String = "SELECT * FROM tblEmployee"
         ' This local hides the form-level DSGlobal, so the field is left as it was by this method.
         Dim DSGlobal As New DataSet 'allows multiple tables on allowable format
@@ -15,12 +14,9 @@ Partial Public Class Form1a
         ' the Try on both the success and the failure path.
         connect.Open()
         daGlobal.Fill(DSGlobal, "tblEmployee")                      '' - A collect of tables
-        '2. Getting a datarow object to manipulate tbl that is in DSGlobal; making it the typeset of tblEmployee
+        Dim tblEmployee = DSGlobal.Tables(0)
+        Dim newEmployeeRow = tblEmployee.NewRow  'a new row with the table's columns
 
-        Dim tblEmployee = DSGlobal.Tables(0)  'a tabel
-        Dim newEmployeeRow = tblEmployee.NewRow  'meta data for table in dataset table picks are based on dataset requirements
-
-        '3. Adding other variables.
         Dim index As Integer
         Dim dateNow As New Date
 
@@ -28,7 +24,7 @@ Partial Public Class Form1a
         Dim strCompanyComboBoxValue = ComboBoxAddEmpCompany.Text
         Dim CompIndex, CompanyId As Integer
         Dim rowCount As Integer = 0
-'4. Establishing variable CompanyID by using combobox. 
+        ' The CompanyID is looked up from the name chosen in the company box.
         rowCount = DSCompany.Tables(0).Rows.Count - 1
         ' There is no Exit For, so if two companies share a name, the CompanyID of the last one is
         ' kept.
@@ -142,12 +138,10 @@ Partial Public Class Form1a
             newEmployeeRow("EMail") = "unknown"
         End If
 
-        '4. use tblPicks object with newEmployeeRow appended using Rows collection 
         tblEmployee.Rows.Add(newEmployeeRow) '- adds all the data in DSGlobal
-        '5. Saving work - the connect. Control flow for error checking or exception checking or modality?
 
         Try
-            daGlobal.Update(DSGlobal, "tblEmployee") '1. .Update can effect more than one table but we want to affect tblPicks only
+            daGlobal.Update(DSGlobal, "tblEmployee")
             ' Marks the rows as unchanged so that a later Update on this table does not send them
             ' again.
             DSGlobal.Tables(0).AcceptChanges() 'refreshes and puts the accurate data in place of a new (changed) table
@@ -356,14 +350,12 @@ Partial Public Class Form1a
     ''' of that label's table.
     ''' </summary>
     Private Sub UpdateLabelFont(ByVal newFont As System.Drawing.Font, ByVal stFieldName As String, ByVal LabelName As Label)
-        '1. Making sure the correct dataset, adaptor and commandbuilder.
-        '2. Updating the table and dataset
         Dim adaptor As OleDbDataAdapter
         Dim cmdBuilder As OleDbCommandBuilder
         Dim ds As DataSet
         Dim intFrontArrayIndex As Integer
         Dim bkcolor As String = ""
-        Dim LblName As String = CType(LabelName, Control).Name.ToString
+        Dim LblName As String = LabelName.Name
         Dim tblPickName, stStrip, LblLesslbl, LblLesslblLess, sign, LblLblBackLess, NamelblLess As String
         tblPickName = Replace(LblName, "lbl", "tbl")
         ' Label names must be "lbl", then Front or Back, then a number. For "lblFront3", stripping
@@ -386,7 +378,7 @@ Partial Public Class Form1a
             MsgBox("Houston, we have a problem")
         End If
         NamelblLess = "lbl"
-        LblLblBackLess = Replace(CType(LabelName, Control).Name, NamelblLess, "")
+        LblLblBackLess = Replace(LabelName.Name, NamelblLess, "")
         ' For "lblBack2" the background colour column is "Back2BGColor", next to "Back2Font",
         ' "Back2FontSize", "Back2FontStyle" and "Back2FontColor".
         sign = LblLblBackLess + "BGColor"
@@ -395,15 +387,15 @@ Partial Public Class Form1a
         Dim LblLesslblLesslbl = newFont.Size.ToString
         Dim LblLesslblLesslblLess = CStr(newFont.Style)
 
-        bkcolor = CType(LabelName, Control).ForeColor.ToString
+        bkcolor = LabelName.ForeColor.ToString
 
         tblPickName = ds.Tables(0).TableName
         ' iCompPos counts from 1, so the row index is one less. With iCompPos 1, row 0 is written.
         ds.Tables(0).Rows(iCompPos - 1).Item(stFieldName) = newFont.Name
         ds.Tables(0).Rows(iCompPos - 1).Item(stFieldName + "Size") = LblLesslblLesslbl
         ds.Tables(0).Rows(iCompPos - 1).Item(stFieldName + "Style") = newFont.Style
-        ds.Tables(0).Rows(iCompPos - 1).Item(stFieldName + "Color") = CType(LabelName, Control).ForeColor
-        ds.Tables(0).Rows(iCompPos - 1).Item(sign) = CType(LabelName, Control).BackColor
+        ds.Tables(0).Rows(iCompPos - 1).Item(stFieldName + "Color") = LabelName.ForeColor
+        ds.Tables(0).Rows(iCompPos - 1).Item(sign) = LabelName.BackColor
         ' Takes the generated UPDATE so that Update writes the changed row back to the database.
         adaptor.UpdateCommand = cmdBuilder.GetUpdateCommand
         Try
@@ -419,7 +411,7 @@ Partial Public Class Form1a
         lblTempFont = CType(ContextMenuLabel.SourceControl, Label)
         ' Clears the label border before its colour is updated.
         lblTempFont.BorderStyle = BorderStyle.None
-        stCntrlType = CType(lblTempFont, Control).Name
+        stCntrlType = lblTempFont.Name
         stLblFontName = Replace(stCntrlType, "lbl", "") + "FontColor"
         UpdateBadgeFrontLabel(lblTempFont, stLblFontName)
     End Sub
@@ -437,10 +429,6 @@ Partial Public Class Form1a
         Dim cmdBuilder As OleDbCommandBuilder
         Dim ds As DataSet
         Dim intFrontArrayIndex As Integer
-        '2. Establish the dataset, adaptor, and command builder
-        '2a. Use the form control to establish if dealing with Front or Back
-        '3a. Use form control name to find table name
-        '3. Use datasetname
         stGetProperty = ContextMenuLabel.SourceControl.Name  'get control name
         stLblLess = "lbl"
         stLbl = Replace(stGetProperty, stLblLess, "tbl")
@@ -588,10 +576,6 @@ Partial Public Class Form1a
         Dim cmdBuilder As OleDbCommandBuilder
         Dim ds As DataSet
         Dim intFrontArrayIndex As Integer
-        '2. Establish the dataset, adaptor, and command builder
-        '2a. Use the form control to establish if dealing with Front or Back
-        '3a. Use form control name to find table name
-        '3. Use datasetname
         stGetProperty = ContextMenuLabel.SourceControl.Name  'get control name
         stLbl = Replace(stGetProperty, "lbl", "tbl")
         If InStr(stGetProperty, "Front") Then

@@ -406,7 +406,7 @@ Partial Public Class Form1a
             If CInt(txtAddCompImageHeight.Text) > 140 Then
                 ' "140" passes every check in the nested call, so the recursion stops there.
                 txtAddCompImageHeight.Text = 140
-                MsgBox("Maximum height 140 pixels.", 16384, "Limited")
+                MsgBox("Maximum height 140 pixels.", MsgBoxStyle.MsgBoxHelp, "Limited")
             End If
             PictureBoxAddCompLogo.Height = CInt(txtAddCompImageHeight.Text)
             ' The logo's bottom edge sits 30 px above the text box. For example, a text box top of
@@ -436,9 +436,8 @@ Partial Public Class Form1a
         If stORDER = "" Then stORDER = " ORDER BY tblCompany.CompanyName"
 
         Dim SQLString As String = stField & stTABLES & stWHERE & stORDER
-        Dim command As String = SQLString
 
-        Dim adaptor As New OleDbDataAdapter(command, connect)
+        Dim adaptor As New OleDbDataAdapter(SQLString, connect)
         Dim cmdBuilder As New OleDbCommandBuilder(adaptor)
 
         Dim DSEmpList As New DataSet
@@ -447,7 +446,7 @@ Partial Public Class Form1a
         ' connect must be closed on entry, or Open throws. If Fill throws, the connection is still
         ' closed, but the cursor reset is skipped.
         connect.Open()
-        adaptor = New OleDbDataAdapter(command, connect)
+        adaptor = New OleDbDataAdapter(SQLString, connect)
         Try
             adaptor.Fill(DSEmpList)
         Finally
@@ -570,8 +569,8 @@ Partial Public Class Form1a
             stEmp = stEmp & " " & DSTempDelete.Tables(0).Rows(iDeletePos).Item("LastName")
 
             'MsgBox = vbYesNo 4 msgboxresult = vbYes 6 , vbNo 7
-            msgboxresult = MsgBox("Remove " & stEmp & " from database?", 4, "Delete Record")
-            If msgboxresult = 6 Then
+            msgboxresult = MsgBox("Remove " & stEmp & " from database?", MsgBoxStyle.YesNo, "Delete Record")
+            If msgboxresult = MsgBoxResult.Yes Then
 
                 DSTempDelete.Tables(0).Rows(iDeletePos).Delete()
                 adaptor.UpdateCommand = cmdBuilder.GetUpdateCommand()
@@ -580,14 +579,14 @@ Partial Public Class Form1a
                     boolHasChanges = False
                     DSTempDelete.Dispose()
                 Catch
-                    MsgBox("There may have been" & vbCrLf & "a problem updating the" & vbCrLf & "image for this record.", 0, "Possible Data Error") 'Delete Aborted
+                    MsgBox("There may have been" & vbCrLf & "a problem updating the" & vbCrLf & "image for this record.", MsgBoxStyle.OkOnly, "Possible Data Error") 'Delete Aborted
                 End Try
                 ' Stepping iGlobPos back keeps the 1-based position within the shorter list.
                 If iGlobPos > 1 Then iGlobPos = iGlobPos - 1
                 CheckForChanges()
                 PreviousNextButtons()
             Else
-                MsgBox("Delete Aborted.", 0, "Delete Record")
+                MsgBox("Delete Aborted.", MsgBoxStyle.OkOnly, "Delete Record")
             End If
 
             FillDataSet()
@@ -649,7 +648,7 @@ Partial Public Class Form1a
             stDeletionMessage = "'" & stDeleteEmployeeCompany & "' contains no employee records. Proceed?"
         End If
 
-        Return MsgBox(stDeletionMessage, 4, stDeleteAll) 'vbYesNo = 4 vbyes = 6, vbno = 7
+        Return MsgBox(stDeletionMessage, MsgBoxStyle.YesNo, stDeleteAll)
 
     End Function
     Private Sub RemoveAssociatedFontRows(ByVal iCompID As Integer)
@@ -740,12 +739,8 @@ Partial Public Class Form1a
 
 
     Private Sub btnRect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim timer As Integer = 8
-        Dim selected As Integer = 10
-        Dim step1 As Integer = 5
-        Dim current As Object = PanelPrint
         Form.ActiveForm.BackColor = System.Drawing.Color.White
-        SurroundObject(selected, step1, timer, current)
+        SurroundObject(10, 5, 8, PanelPrint)
     End Sub
 
 End Class

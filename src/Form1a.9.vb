@@ -54,13 +54,13 @@ Partial Public Class Form1a
                 End If
             Next pct
             ac = lblCurrent.Name
-            If DSFront1.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront1
-            If DSFront2.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront2
-            If DSFront3.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront3
-            If DSFront4.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront4
-            If DSFront5.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront5
-            If DSFront6.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront6
-            If DSFront7.Tables.Item(0).TableName.ToString = dft1 Then DSWorking = DSFront7
+            If DSFront1.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront1
+            If DSFront2.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront2
+            If DSFront3.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront3
+            If DSFront4.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront4
+            If DSFront5.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront5
+            If DSFront6.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront6
+            If DSFront7.Tables.Item(0).TableName = dft1 Then DSWorking = DSFront7
             ' The company's CompPos value is matched against CoID in the chosen front table. When
             ' several rows match, the last one wins. When none does, the first row is used.
             intCompPos = CInt(Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1)("CompPos"))
@@ -165,8 +165,8 @@ Partial Public Class Form1a
 
         ' Both sizes must be set before SizeFrontLabels, which reads them. Non-numeric text in
         ' either box throws.
-        Me.FrontCompPicBox.Height = CInt(Me.txtCompanyFrontLogoHeight.Text.ToString)
-        Me.FrontEmpPicBox.Width = CInt(Me.txtEmpPicWidth.Text.ToString)
+        Me.FrontCompPicBox.Height = CInt(Me.txtCompanyFrontLogoHeight.Text)
+        Me.FrontEmpPicBox.Width = CInt(Me.txtEmpPicWidth.Text)
 
         SizeFrontLabels()
     End Sub    'Populates Front Data

@@ -21,7 +21,7 @@ Public Class FrmBC
         ' is passed to the printer.
         For iCount = 0 To (iControlCount - 1)
             strControlName = Me.Controls.Item(iCount).Name
-            If Me.Controls.Item(iCount).Name.ToString = strTarget Then
+            If Me.Controls.Item(iCount).Name = strTarget Then
                 panSource = Me.Controls.Item(iCount)
             End If
         Next

@@ -237,7 +237,7 @@ Partial Public Class frmThumbs
                     stFilename = Form1.ExtractFileName(fileNo(i))
                     stDest = stPath & stFilename
                     Try
-                        Form1.lbliComp.Text = "Copying " & stSource & Chr(13) & Chr(10) & " to " & stDest
+                        Form1.lbliComp.Text = "Copying " & stSource & vbCrLf & " to " & stDest
                         ' A file that fails to copy is reported and skipped, and the loop goes on
                         ' to the next one.
                         FileCopy(stSource, stDest)
@@ -299,7 +299,7 @@ Partial Public Class frmThumbs
             RefreshThumbs()
         Catch
             Dim stWarn As String
-            stWarn = "Badger was unable to delete " & stPic & ". It may be open and in use by some other process." & Chr(13) & Chr(10) & "Please check to see if the file is available for deletion."
+            stWarn = "Badger was unable to delete " & stPic & ". It may be open and in use by some other process." & vbCrLf & "Please check to see if the file is available for deletion."
             MsgBox(stWarn, MsgBoxStyle.OkOnly, stTitle)
         End Try
     End Sub

@@ -16,16 +16,16 @@ Partial Public Class Form1a
         ' The position is used as 1-based, so 0 would index row -1 and throw. CInt throws if
         ' FrontLogoHeight is DBNull.
         iTempFrontLogoHeight = CInt(DSCompany.Tables(0).Rows(i - 1).Item("FrontLogoHeight"))
-        Dim iw As Integer
-        Dim id As Integer
-        iw = FrontEmpPicBox.Width
-        id = Panel2.Width
-        Dim i2 As Integer
+        Dim iEmpPicWidth As Integer
+        Dim iPanelWidth As Integer
+        iEmpPicWidth = FrontEmpPicBox.Width
+        iPanelWidth = Panel2.Width
+        Dim iLogoWidth As Integer
         ' The logo fills the panel width to the right of the photo. For example, with Panel2 at
         ' 300 and the photo at 100, the logo is 200 wide at Left 100.
-        i2 = id - iw
-        FrontCompPicBox.Width = i2
-        FrontCompPicBox.Left = iw
+        iLogoWidth = iPanelWidth - iEmpPicWidth
+        FrontCompPicBox.Width = iLogoWidth
+        FrontCompPicBox.Left = iEmpPicWidth
 
 
     End Sub

@@ -272,7 +272,7 @@ Partial Public Class Form1a
         Dim iImageCount As Integer
         Dim stNewFileProposed As String
         Dim stOrigFile As String
-        Dim littlearrayimages() As String
+        Dim stImageFiles() As String
         Dim stnewname, stImagePath, ImageFolder As String
         Dim _MsgBoxResult As VB.MsgBoxResult
         Dim ifilenames, iArray As Integer
@@ -293,37 +293,35 @@ Partial Public Class Form1a
 
 
             ' ReDim (n) creates n + 1 slots. Only the first n are filled and copied.
-            ReDim littlearrayimages(ifilenames)
+            ReDim stImageFiles(ifilenames)
             _MsgBoxResult = VB.MsgBox("Copy to Image Folder?", vbOKCancel, "Import Image Files")
             If _MsgBoxResult = VB.MsgBoxResult.Ok Then
                 Me.lbliComp.Visible = True
                 iImageCount = 0
                 If ifilenames > 0 Then
                     For Each DirPath In browseDialog.FileNames
-                        littlearrayimages(iImageCount) = DirPath
+                        stImageFiles(iImageCount) = DirPath
                         iImageCount = iImageCount + 1
                     Next
                 Else
-                    littlearrayimages(0) = browseDialog.FileName
+                    stImageFiles(0) = browseDialog.FileName
                 End If
                 Me.Cursor = Cursors.WaitCursor
                 For iArray = 0 To ifilenames - 1
-                    stNewFileProposed = littlearrayimages(iArray)
-                    stnewname = ExtractFileName(littlearrayimages(iArray))
+                    stNewFileProposed = stImageFiles(iArray)
+                    stnewname = ExtractFileName(stImageFiles(iArray))
                     stImagePath = ImageFolder & stnewname
-                    If 1 = 1 Then
-                        Try
-                            lbliComp.Text = "Copying " & stNewFileProposed & vbCrLf & " to " & stImagePath
-                            ' A file that fails to copy is reported and skipped, and the rest
-                            ' continue.
-                            FileCopy(stNewFileProposed, stImagePath)
-                            ' Lets the label repaint between copies.
-                            System.Windows.Forms.Application.DoEvents()
-                        Catch ex As Exception
-                            MsgBox(ex.Message, MsgBoxStyle.Critical, "Import Image Files")
+                    Try
+                        lbliComp.Text = "Copying " & stNewFileProposed & vbCrLf & " to " & stImagePath
+                        ' A file that fails to copy is reported and skipped, and the rest
+                        ' continue.
+                        FileCopy(stNewFileProposed, stImagePath)
+                        ' Lets the label repaint between copies.
+                        System.Windows.Forms.Application.DoEvents()
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Import Image Files")
 
-                        End Try
-                    End If
+                    End Try
 
                 Next
 

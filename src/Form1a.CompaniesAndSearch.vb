@@ -568,7 +568,6 @@ Partial Public Class Form1a
             stEmp = DSTempDelete.Tables(0).Rows(iDeletePos).Item("FirstName")
             stEmp = stEmp & " " & DSTempDelete.Tables(0).Rows(iDeletePos).Item("LastName")
 
-            'MsgBox = vbYesNo 4 msgboxresult = vbYes 6 , vbNo 7
             msgboxresult = MsgBox("Remove " & stEmp & " from database?", MsgBoxStyle.YesNo, "Delete Record")
             If msgboxresult = MsgBoxResult.Yes Then
 
@@ -597,7 +596,7 @@ Partial Public Class Form1a
 
 
             MsgBox("The employee '" & stEmp & "' is the last record in the database." + _
-              " You will have to add at least one new record before this record can be deleted.", 16, "Delete Aborted")
+              " You will have to add at least one new record before this record can be deleted.", MsgBoxStyle.Critical, "Delete Aborted")
             DSTempDelete.Dispose()
         End If
         ' The profiles are counted after the deletion and reload.

@@ -499,7 +499,7 @@ Partial Public Class Form1a
         clrDefault = Me.ColorDialog.Color
         ' This is the dialog's type name, then ",  Color: ", then the colour text, which is the
         ' form ParseDialogColorFromDB expects.
-        stColor = CStr(ColorDialog.ToString)
+        stColor = ColorDialog.ToString
         DSTable.Tables(0).Rows(iCompPos - 1).Item(stItem) = stColor
         adaptorFront.UpdateCommand = cmdBuilderFront.GetUpdateCommand()
         'Update the DataSet.
@@ -524,7 +524,7 @@ Partial Public Class Form1a
         Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
         Me.ColorDialog.ShowDialog()
         clrDefault = Me.ColorDialog.Color
-        stColor = CStr(Me.ColorDialog.ToString)
+        stColor = Me.ColorDialog.ToString
         DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorFront") = stColor
 
         adaptorComp.UpdateCommand = cmdBuilderComp.GetUpdateCommand()
@@ -548,7 +548,7 @@ Partial Public Class Form1a
         Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
         Me.ColorDialog.ShowDialog()
         clrDefault = Me.ColorDialog.Color
-        stColor = CStr(Me.ColorDialog.ToString)
+        stColor = Me.ColorDialog.ToString
         DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorBack") = stColor
 
         adaptorComp.UpdateCommand = cmdBuilderComp.GetUpdateCommand()

@@ -1,6 +1,7 @@
 ' Runs every public Sub of the classes named *Tests, each on a fresh copy of the shipped data,
 ' and prints "N passed, N failed". "BadgeTests.exe exit" is the child process of the Exit test.
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 
 Public Module Runner
     Public Function Main(ByVal args() As String) As Integer
@@ -23,6 +24,13 @@ Public Module Runner
             Next
         Next
         Console.WriteLine(passed & " passed, " & failed & " failed")
-        Return If(failed = 0 AndAlso passed > 0, 0, 1)
+        Console.Out.Flush()
+        ' Mono may crash freeing fonts in its shutdown and then hang, so the runner ends without it.
+        EndProcess(If(failed = 0 AndAlso passed > 0, 0, 1))
+        Return 1
     End Function
+
+    <DllImport("libc", EntryPoint:="_exit")>
+    Private Sub EndProcess(ByVal code As Integer)
+    End Sub
 End Module

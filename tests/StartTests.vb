@@ -30,8 +30,10 @@ Public Class StartTests
             psi.UseShellExecute = False
             psi.RedirectStandardOutput = True
             Using p As Process = Process.Start(psi)
+                Dim ended As Boolean = p.WaitForExit(60000)
+                If Not ended Then p.Kill()
                 Dim output As String = p.StandardOutput.ReadToEnd()
-                Check(p.WaitForExit(60000), exitControl & " ended the program")
+                Check(ended, exitControl & " ended the program")
                 Same(0, p.ExitCode, exitControl & " exit code")
                 Check(Not output.Contains("still running"), exitControl & " returned instead of ending")
             End Using

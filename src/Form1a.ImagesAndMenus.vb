@@ -320,7 +320,6 @@ Partial Public Class Form1a
                         System.Windows.Forms.Application.DoEvents()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Import Image Files")
-
                     End Try
 
                 Next

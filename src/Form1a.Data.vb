@@ -514,9 +514,12 @@ Partial Public Class Form1a
         End Try
     End Sub
     Private Sub UpdatePanelBG()
-        ' Same two-step lookup as UpdateBackPanelBG, for the front's colour.
+        ' Same lookup as UpdateBackPanelBG, for the front's colour.
         Dim iCompPos As Integer = CInt(DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("CompanyID"))
-        Dim iDSColorID As Integer = CInt(DSCompany.Tables(0).Rows(iCompPos - 1).Item("CompanyID"))
+        Dim iDSColorID As Integer
+        For Each rowCompany As DataRow In DSCompany.Tables(0).Rows
+            If rowCompany.Item("CompanyID") = iCompPos Then iDSColorID = DSCompany.Tables(0).Rows.IndexOf(rowCompany) + 1
+        Next
         Dim stIDBGColor As String
         Dim clrDefault As Color
         Dim stColor As String
@@ -536,11 +539,13 @@ Partial Public Class Form1a
         End Try
     End Sub
     Private Sub UpdateBackPanelBG()
-        ' Two-step lookup: the employee's CompanyID picks a company row, and that row's CompanyID
-        ' picks the row holding the colour. CompanyID 3 reads row 2; if its CompanyID is 5, row 4
-        ' is used. Rows must sit in CompanyID order for this to reach the right company.
-        Dim iDSColorID As Integer = CInt(DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("CompanyID"))
-        iDSColorID = CInt(DSCompany.Tables(0).Rows(iDSColorID - 1).Item("CompanyID"))
+        ' The colour is in the company row whose CompanyID matches the employee's, the row the
+        ' badge is drawn from (PopulateTextBoxes); iDSColorID is that row's 1-based position.
+        Dim iCompanyID As Integer = CInt(DSGlobal.Tables(0).Rows(iGlobPos - 1).Item("CompanyID"))
+        Dim iDSColorID As Integer
+        For Each rowCompany As DataRow In DSCompany.Tables(0).Rows
+            If rowCompany.Item("CompanyID") = iCompanyID Then iDSColorID = DSCompany.Tables(0).Rows.IndexOf(rowCompany) + 1
+        Next
         Dim stIDBGColor As String
         Dim clrDefault As Color
         Dim stColor As String

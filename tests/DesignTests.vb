@@ -21,6 +21,18 @@ Public Class DesignTests
         f = StartProgram(keepData:=True)
         Same(front.ToArgb(), f.Panel2.BackColor.ToArgb(), "front after a restart")
         Same(back.ToArgb(), f.Panel3.BackColor.ToArgb(), "back after a restart")
+        ' After a company delete, the company left no longer stands at the row of its CompanyID.
+        CompanyTests.AddAcme(f)
+        CompanyTests.AddProfile(f, "Acmeson", 1)
+        f.TabControlMain.SelectedTab = f.TabPageCompany
+        f.btnPreviousCompany.PerformClick()
+        f.ButtonNewCompDel.PerformClick()
+        ChooseColor(f, back)
+        RightClick(f.ContextMenuLabel, f.lblFront2, f.MIFrontBGColor)
+        ChooseColor(f, front)
+        RightClick(f.ContextMenuLabel, f.lblBack2, f.MIFrontBGColor)
+        Same(back.ToArgb() & " " & front.ToArgb(), f.Panel2.BackColor.ToArgb() & " " & f.Panel3.BackColor.ToArgb(), "Acme's badge after the delete")
+        Check(CStr(Scalar("SELECT IDBGColorFront FROM tblCompany")).EndsWith(back.ToString()) AndAlso CStr(Scalar("SELECT IDBGColorBack FROM tblCompany")).EndsWith(front.ToString()), "saved for Acme")
     End Sub
 
     Public Sub LogoHeightStepsLargerAndSmallerUpTo140()

@@ -352,11 +352,13 @@ Partial Public Class Form1a
     ''' Deletes the current company and its employees, then refreshes the display.
     ''' </summary>
     Private Sub ButtonNewCompDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNewCompDel.Click
-        Dim iRows, iCoId As Integer
+        Dim iRows, iCoId, iCoPos As Integer
 
         Me.Cursor = Cursors.WaitCursor
 
         iCoId = DSCompany.Tables(0).Rows(iCompPos - 1).Item("CompanyID")
+        ' The label rows' CoID holds the company's CompPos, which DeleteCompany renumbers.
+        iCoPos = DSCompany.Tables(0).Rows(iCompPos - 1).Item("CompPos")
         iRows = DSCompany.Tables(0).Rows.Count
 
         ' Order matters. Menu items are renamed first because UpdateMenuItems reads the company
@@ -389,7 +391,7 @@ Partial Public Class Form1a
             End Try
 
             Try
-                RemoveAssociatedFontRows(iCoId)
+                RemoveAssociatedFontRows(iCoPos)
             Catch
 
             End Try

@@ -124,6 +124,15 @@ Public Class CompanyTests
         Same("Acme", f.txtCompanyName.Text, "the first company left is shown")
         Same("Acme", f.lblFront2.Text, "its profile's badge")
         Same("Al  Acmeson", f.lblFront1.Text.Replace("unknown", ""), "the profile left")
+        ' A later delete takes the label rows of the company deleted, not of the one added after it.
+        f.TabControlMain.SelectedTab = f.TabPageAddCompany
+        f.txtAddCompName.Text = "Birch"
+        f.btnAddCompDone.PerformClick()
+        f.TabControlMain.SelectedTab = f.TabPageCompany
+        f.btnPreviousCompany.PerformClick()
+        Same("Acme", f.txtCompanyName.Text, "second company to delete")
+        f.ButtonNewCompDel.PerformClick()
+        Same("3 3", Scalar("SELECT ID FROM tblFront1") & " " & Scalar("SELECT ID FROM tblBack8"), "Birch's label rows are the ones kept")
     End Sub
 
     Public Sub DeleteCompanyStopsAtAFailedStepAndKeepsTheOtherCompanysLabels()

@@ -164,6 +164,11 @@ Partial Public Class Form1a
         lblPrint8.ForeColor = lblBack8.ForeColor
 
 
+        ' PictureBox6 and the hidden PrintEmpPicBox are not copied from the badge like the
+        ' children above, so they take their designed and front sizes again; else Scale would
+        ' multiply them once more at every layout.
+        PictureBox6.Bounds = New Rectangle(71, -62, 252, 62)
+        PrintEmpPicBox.Size = FrontEmpPicBox.Size
         'size and center back
         PanelPrint.Scale(x, y)
         Me.Text = ":Magnification = " & Me.DSCompany.Tables(0).Rows(Me.iCompPos - 1).Item("PrintX")

@@ -482,6 +482,11 @@ Partial Public Class Form1a
 
         lblPrint7.BackColor = lblFront7.BackColor
         lblPrint7.ForeColor = lblFront7.ForeColor
+        ' PictureBox6, and on the front lblPrint8, are not copied from the badge like the children
+        ' above, so they take their designed bounds again; else Scale would multiply them once
+        ' more at every layout.
+        PictureBox6.Bounds = New Rectangle(71, -62, 252, 62)
+        lblPrint8.Bounds = New Rectangle(268, 222, 125, 24)
         ' Control.Scale multiplies the position as well as the size of the panel and its children,
         ' so Top and Left are reset right after this call. For example, Left 20 with x 1.5 would
         ' become 30.

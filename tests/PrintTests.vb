@@ -49,6 +49,14 @@ Public Class PrintTests
         f = StartProgram(keepData:=True)
         f.btn.PerformClick()
         Check(Math.Abs(337.5 * 0.9 - f.PanelPrint.Width) <= 1, "scale kept after a restart: " & f.PanelPrint.Width)
+        ' At one size, each Refresh lays out each side's preview the same.
+        Dim layout As Func(Of String) = Function() String.Join(" ", f.PanelPrint.Controls.Cast(Of Control)().Select(Function(c) c.Name & c.Bounds.ToString()))
+        For Each side As Button In {f.btn, f.BtnBackCreditCard}
+            side.PerformClick()
+            Dim first As String = layout()
+            f.btnRefresh.PerformClick()
+            Same(first, layout(), side.Text & " refreshed")
+        Next
     End Sub
 
     Public Sub AbortReturnsToTheTabs()

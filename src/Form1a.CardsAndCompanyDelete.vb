@@ -209,6 +209,8 @@ Partial Public Class Form1a
         ' The panel's tab is made visible and allowed to paint while the card form is built. The
         ' previous tab is restored at the end.
         TabControlMain.SelectedTab = TabToCopy
+        ' The tab switch shows the summary, which lies over the back badge's right edge.
+        PanelSummary.Visible = False
         Application.DoEvents()
 
         BCView01.Panel = panelChoice

@@ -27,6 +27,7 @@ Public Class CardTests
                 Next
             Next
             Check(sideColoured * 16 > image.Width * image.Height \ 4, "a quarter of the card shows the side's background")
+            Same(side.ToArgb(), image.GetPixel(image.Width - 3, image.Height \ 2).ToArgb(), "the card's right edge")
         Next
     End Sub
 

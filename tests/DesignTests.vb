@@ -11,6 +11,20 @@ Public Class DesignTests
         Dim f As Form1a = StartProgram()
         Dim front As Color = Color.FromArgb(255, 10, 20, 30)
         Dim back As Color = Color.FromArgb(255, 200, 100, 50)
+        ' Light green, the third swatch of the top row, picked with OK; then Cancel on the back
+        ' leaves the back white.
+        AnswerWith(Function(box As Form)
+                       Dim swatch As Control = AllControls(box).Find(Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Location = New Point(50, 15))
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                       ClickButton(box, "OK")
+                       Return DialogResult.None
+                   End Function)
+        RightClick(f.ContextMenuLabel, f.lblFront2, f.MIFrontBGColor)
+        Answer(DialogResult.Cancel)
+        RightClick(f.ContextMenuLabel, f.lblBack2, f.MIFrontBGColor)
+        Same(Color.FromArgb(128, 255, 128).ToArgb(), f.Panel2.BackColor.ToArgb(), "light green shown")
+        Same(Color.White.ToArgb(), f.Panel3.BackColor.ToArgb(), "back kept white on Cancel")
+        Check(CStr(Scalar("SELECT IDBGColorBack FROM tblCompany")).EndsWith("[White]"), "back saved white")
         ChooseColor(f, front)
         RightClick(f.ContextMenuLabel, f.lblFront2, f.MIFrontBGColor)
         Same(front.ToArgb(), f.Panel2.BackColor.ToArgb(), "front shown")

@@ -495,9 +495,9 @@ Partial Public Class Form1a
         Dim stIDBGColor As String
         stIDBGColor = DSTable.Tables(0).Rows(iCompPos - 1).Item(stItem)
         Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
-        ' The ShowDialog result is not checked; on Cancel the dialog keeps the colour parsed
-        ' above, so the same colour is written back.
-        Me.ColorDialog.ShowDialog()
+        ' On Cancel the colour parsed above is loaded again, as Mono's dialog would otherwise
+        ' return the colour last clicked in it, so the same colour is written back.
+        If Me.ColorDialog.ShowDialog() <> DialogResult.OK Then Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
         cControl.ForeColor = Me.ColorDialog.Color
         clrDefault = Me.ColorDialog.Color
         ' This is the dialog's type name, then ",  Color: ", then the colour text, which is the
@@ -528,7 +528,7 @@ Partial Public Class Form1a
         Dim stColor As String
         stIDBGColor = DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorFront")
         Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
-        Me.ColorDialog.ShowDialog()
+        If Me.ColorDialog.ShowDialog() <> DialogResult.OK Then Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
         clrDefault = Me.ColorDialog.Color
         stColor = Me.ColorDialog.ToString
         DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorFront") = stColor
@@ -554,7 +554,7 @@ Partial Public Class Form1a
         Dim stColor As String
         stIDBGColor = DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorBack")
         Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
-        Me.ColorDialog.ShowDialog()
+        If Me.ColorDialog.ShowDialog() <> DialogResult.OK Then Me.ParseDialogColorFromDB(stIDBGColor, Me.ColorDialog)
         clrDefault = Me.ColorDialog.Color
         stColor = Me.ColorDialog.ToString
         DSCompany.Tables(0).Rows(iDSColorID - 1).Item("IDBGColorBack") = stColor

@@ -7,20 +7,28 @@ Public Class DesignTests
                    End Function)
     End Sub
 
+    ''' <summary>
+    ''' Answers the next colour dialog by clicking light green, the third swatch of the top row,
+    ''' then the given button.
+    ''' </summary>
+    Private Shared Sub ClickLightGreenThen(ByVal button As String)
+        AnswerWith(Function(box As Form)
+                       Dim swatch As Control = AllControls(box).Find(Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Location = New Point(50, 15))
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                       ClickButton(box, button)
+                       Return DialogResult.None
+                   End Function)
+    End Sub
+
     Public Sub BackgroundColourOfEachSideIsChosenSavedAndShown()
         Dim f As Form1a = StartProgram()
         Dim front As Color = Color.FromArgb(255, 10, 20, 30)
         Dim back As Color = Color.FromArgb(255, 200, 100, 50)
-        ' Light green, the third swatch of the top row, picked with OK; then Cancel on the back
+        ' Light green picked with OK on the front; on the back, clicked and then cancelled, which
         ' leaves the back white.
-        AnswerWith(Function(box As Form)
-                       Dim swatch As Control = AllControls(box).Find(Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Location = New Point(50, 15))
-                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
-                       ClickButton(box, "OK")
-                       Return DialogResult.None
-                   End Function)
+        ClickLightGreenThen("OK")
         RightClick(f.ContextMenuLabel, f.lblFront2, f.MIFrontBGColor)
-        Answer(DialogResult.Cancel)
+        ClickLightGreenThen("Cancel")
         RightClick(f.ContextMenuLabel, f.lblBack2, f.MIFrontBGColor)
         Same(Color.FromArgb(128, 255, 128).ToArgb(), f.Panel2.BackColor.ToArgb(), "light green shown")
         Same(Color.White.ToArgb(), f.Panel3.BackColor.ToArgb(), "back kept white on Cancel")
@@ -93,6 +101,9 @@ Public Class DesignTests
         ChooseColor(f, c)
         RightClick(f.ContextMenuLabel, f.lblBack3, f.MIFontColor)
         Same(c.ToArgb(), f.lblBack3.ForeColor.ToArgb(), "shown")
+        ClickLightGreenThen("Cancel")
+        RightClick(f.ContextMenuLabel, f.lblBack3, f.MIFontColor)
+        Same(c.ToArgb(), f.lblBack3.ForeColor.ToArgb(), "kept on Cancel")
         f = StartProgram(keepData:=True)
         Same(c.ToArgb(), f.lblBack3.ForeColor.ToArgb(), "after a restart")
     End Sub

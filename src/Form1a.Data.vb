@@ -26,8 +26,8 @@ Partial Public Class Form1a
         If InStr(stColor, "A=") = 0 Then
             bHasAlpha = False
         End If
-        ' Mono's dialog ignores a Color equal to the one set before its last OK, and would keep
-        ' the colour picked then; Empty always resets it, so the colour set below is taken.
+        ' Mono's dialog ignores a Color equal to the one set before, and would keep the colour
+        ' last picked in it; Empty always resets it, so the colour set below is taken.
         dDialog.Color = Color.Empty
         Dim stSearchSnglQ As String = ChrW(39)
         ' Drops at most two single quotes so the prefix and field markers below can match; any
